@@ -469,6 +469,7 @@ Public Class frmMain
                         intFirst = 0
                     Else
                         strRemCol = strLine.Split(strRem1, StringSplitOptions.None)
+                        If strRemCol.Length = intColCount + 1 AndAlso strRemCol(0).Length = 0 Then strRemCol = strRemCol.Skip(1).ToArray() 'Monoは行頭に空の行ヘッダー欄が付く
                         intLine = intLine + 1
                         If intLine > intWLineCount Then
                             .Page.End()
