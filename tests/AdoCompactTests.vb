@@ -1,0 +1,95 @@
+Imports Houkan2Bank
+
+''' <summary>A temp copy of the shipped Houkan2Bank.sdf as the own DB; closes every connection after the test.</summary>
+Public MustInherit Class AdoTestBase
+    Implements IDisposable
+
+    Protected ReadOnly strDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString)
+    Protected ReadOnly strSdf As String = Path.Combine(strDir, "Houkan2Bank.sdf")
+
+    Protected Sub New()
+        Directory.CreateDirectory(strDir)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Houkan2Bank.sdf"), strSdf)
+        basADOdotNet.strDBFileNameCE = strSdf
+        basADOdotNet.strSQLCEPassword = ""
+        basADOdotNet.strConnectionStringCE = basADOdotNet.Create_Connection_Compact()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        basADOdotNet.DB_Close_OLEDB()
+        basADOdotNet.DB_Close_Compact()
+        basADOdotNet.DB_Close_Compact2()
+        Directory.Delete(strDir, True)
+    End Sub
+End Class
+
+<Collection("basADOdotNet")>
+Public Class AdoCompactTests
+    Inherits AdoTestBase
+
+    <Fact>
+    Public Sub Job2_SavedDatabaseIsFoundAtTheNextStart()
+        basADOdotNet.Get_Sys_Compact()
+        Dim strKeepFile = basADOdotNet.strDBFileNameCE
+        Dim strKeepPass = basADOdotNet.strSQLCEPassword
+        Try
+            Using frm As New frmOptionDBCompact
+                frm.Show()
+                frm.txtDB.Text = strSdf
+                frm.txtPass.Text = "pass"
+                frm.cmdSave.PerformClick()
+            End Using
+            basADOdotNet.strDBFileNameCE = ""
+            basADOdotNet.strSQLCEPassword = ""
+
+            Assert.Equal(0, basADOdotNet.Get_Sys_Compact())
+            Assert.Equal(strSdf, basADOdotNet.strDBFileNameCE)
+            Assert.Equal("pass", basADOdotNet.strSQLCEPassword)
+            basADOdotNet.strConnectionStringCE = basADOdotNet.Create_Connection_Compact()
+            Assert.Equal(0, basADOdotNet.DB_Open_Compact())
+            Assert.Equal(0, basADOdotNet.DB_Close_Compact())
+
+            basADOdotNet.strDBFileNameCE = Path.Combine(strDir, "none.sdf")
+            basADOdotNet.strConnectionStringCE = basADOdotNet.Create_Connection_Compact()
+            Assert.Equal(-1, basADOdotNet.DB_Open_Compact())
+        Finally
+            basADOdotNet.strDBFileNameCE = strKeepFile
+            basADOdotNet.strSQLCEPassword = strKeepPass
+            basADOdotNet.Put_Sys_Compact()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HistorySearchReadsMonthsAsDatesAndLooksUpHoldersOnTheSecondConnection()
+        Dim strInsert = "INSERT INTO 請求履歴 (顧客番号,銀行番号,支店番号,預金種目,口座番号,預金者名,請求月,引落日,請求額,加算額,結果) VALUES ('1','0001','001','1','1234567','ﾔﾏﾀﾞ ﾀﾛｳ',"
+        Assert.Equal(0, basADOdotNet.DB_Open_Compact())
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2017/12/01','2017/12/27',5000,300,'1')", 0))
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2017/11/01 0:00:00','2017/11/27',4000,300,'1')", 0))
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2018/01/01','2018/01/27',3000,300,'1')", 0))
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact("INSERT INTO 利用者口座 (利用者ID,預金者名,利用者名,開始日) VALUES (7,'ﾔﾏﾀﾞ ﾀﾛｳ','山田太郎','2017/04/01')", 0))
+
+        Using frm As New frmSeikyuSearch
+            frm.Show()
+            frm.txtTaisyoMonth1.Value = #11/1/2017#
+            frm.txtTaisyoMonth2.Value = #12/1/2017#
+            frm.cmdSearch.PerformClick()
+            Assert.Equal(2, frm.dgvData.Rows.Count)
+            Assert.Equal("2017/11", frm.dgvData.Rows(0).Cells(0).Value)
+            Assert.Equal("2017/12", frm.dgvData.Rows(1).Cells(0).Value)
+            Assert.Equal("5300", frm.dgvData.Rows(1).Cells(11).Value)
+            Assert.Equal("7-山田太郎", frm.dgvData.Rows(1).Cells(13).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FailedStatementOrQueryGivesMinusOne()
+        Assert.Equal(-1, basADOdotNet.Execute_Query_Compact("UPDATE 設定 SET 無い列=1", 0))
+        Assert.Equal(0, basADOdotNet.DB_Open_Compact())
+        Assert.Equal(-1, basADOdotNet.Execute_Query_Compact("UPDATE 設定 SET 無い列=1", 0))
+        Assert.Equal(-1, basADOdotNet.Execute_Query_Compact2("SELECT * FROM 無い表", 1))
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact2("SELECT * FROM 設定 WHERE ID=1", 1))
+        Assert.True(basADOdotNet.SqlCeResultSet.Read())
+        Assert.Equal(1L, basADOdotNet.SqlCeResultSet("顧客番号"))
+    End Sub
+
+End Class
