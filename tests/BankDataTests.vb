@@ -1,0 +1,87 @@
+Imports Houkan2Bank
+
+Public Class BankDataTests
+
+    Private ReadOnly sjis As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
+
+    ' frmMain の dgvData2 と同じ列位置の表（1 顧客番号, 3 銀行, 4 支店, 7 種目, 8 口座, 9 名義, 10 請求額, 11 加算額, 14 開始日）
+    Private Function Make_RequestFile(ByVal strDir As String) As String
+        Dim dgv As New DataGridView With {.AllowUserToAddRows = False}
+        Dim strFile As String = Path.Combine(strDir, "furikae.txt")
+        For i = 0 To 14
+            dgv.Columns.Add("c" & i, "c" & i)
+        Next
+        dgv.Rows.Add("1", "00000000000000000001", "2017/12/27", "0005", "001", "", "", "1", "1111111", "ﾔﾏﾀﾞ ﾀﾛｳ", "5000", "100", "", "", "2017/12/01")
+        dgv.Rows.Add("2", "00000000000000000002", "2017/12/27", "0009", "123", "", "", "2", "2222222", "山田花子", "3000", "0", "", "", "2017/11/30")
+        dgv.Rows.Add("3", "00000000000000000003", "2017/12/27", "0009", "124", "", "", "1", "3333333", "ｻﾄｳ", "1200", "0", "", "", "")
+        basBankData.strUserBankItakuNumber = "1234567890"
+        basBankData.strUserBankItakuName = "ｶ)ﾃｽﾄｶﾝｺﾞ"
+        basBankData.strUserBankCode = "0001"
+        basBankData.strUserBankName = "みずほ銀行"
+        basBankData.strUserBankShitenCode = "100"
+        basBankData.strUserBankShitenName = "ﾎﾝﾃﾝ"
+        basBankData.strUserBankKozaSyubetu = "1"
+        basBankData.strUserBankKozaNumber = "7654321"
+        basBankData.strUserBankSyubetuCodde = ""
+        basBankData.strNowBankHikiotoshiDate = "2017/12/27"
+        basBankData.strNowBankHikiotoshiDay = "1227"
+        Assert.Equal(0, basBankData.Create_ZenginFD2(dgv, 1, 3, 4, 7, 8, 9, 10, 11, 14, strFile))
+        Return strFile
+    End Function
+
+    Private Function New_TempDir() As String
+        Dim strDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(strDir)
+        Return strDir
+    End Function
+
+    <Fact>
+    Public Sub RequestFile_HeaderDataTrailerEnd()
+        Dim strLines() As String = File.ReadAllText(Make_RequestFile(New_TempDir()), sjis).Split({vbCrLf}, StringSplitOptions.None)
+
+        Assert.Equal(7, strLines.Length)
+        Assert.Equal("", strLines(6))
+        Assert.All(strLines.Take(6), Sub(s) Assert.Equal(120, basVBString.GARROLIO_LenB(s)))
+        Assert.Equal("1910" & "1234567890" & "ｶ)ﾃｽﾄｶﾝｺﾞ".PadRight(40) & "1227" & "0001" & Space(15) & "100" & "ﾎﾝﾃﾝ".PadRight(15) &
+                     "1" & "7654321" & Space(17), strLines(0))
+        Assert.Equal("2" & "0005" & Space(15) & "001" & Space(15) & Space(4) & "1" & "1111111" & "ﾔﾏﾀﾞ ﾀﾛｳ".PadRight(30) &
+                     "0000005100" & "1" & "00000000000000000001" & "0" & Space(8), strLines(1))
+        ' 全角の名義はスペース、開始日が前月・空欄なら新規コード 0
+        Assert.Equal(Space(30) & "0000003000" & "0", basVBString.GARROLIO_MidB(strLines(2), 51, 41))
+        Assert.Equal("0", basVBString.GARROLIO_MidB(strLines(3), 91, 1))
+        Assert.Equal("8" & "000003" & "000000009300" & New String("0"c, 36) & Space(65), strLines(4))
+        Assert.Equal("9" & Space(119), strLines(5))
+    End Sub
+
+    <Fact>
+    Public Sub ResultFile_ReadsBackWithAndWithoutLineBreaks()
+        Dim strDir As String = New_TempDir()
+        Dim strFile As String = Make_RequestFile(strDir)
+        Dim strOneLine As String = Path.Combine(strDir, "oneline.txt")
+        File.WriteAllBytes(strOneLine, File.ReadAllBytes(strFile).Where(Function(b) b <> 13 AndAlso b <> 10).ToArray)
+
+        For Each strName In {strFile, strOneLine}
+            Dim dgv As New DataGridView With {.AllowUserToAddRows = False}
+            For i = 0 To 13
+                dgv.Columns.Add("c" & i, "c" & i)
+            Next
+            dgv.Rows.Add("x")
+            Assert.Equal(0, basBankData.Get_ZenginFDHead(strName))
+            Assert.Equal({"1", "1234567890", "ｶ)ﾃｽﾄｶﾝｺﾞ", "0001", "100", "1227", "1", "7654321"},
+                         {basBankData.strZenginHeadDatakubun, basBankData.strZenginHeadItakuCode, basBankData.strZenginHeadItakuName,
+                          basBankData.strZenginHeadBankCode, basBankData.strZenginHeadShitenCode, basBankData.strZenginHeadHikiotoshi,
+                          basBankData.strZenginHeadYokinSyumoku, basBankData.strZenginHeadYokinNumber})
+            Assert.Equal(0, basBankData.Get_ZenginFDData2Dgv(strName, dgv))
+            Assert.Equal(3, dgv.Rows.Count)
+            Assert.Equal({"2", "0005", "", "001", "", "", "1", "1111111", "ﾔﾏﾀﾞ ﾀﾛｳ", "0000005100", "1", "00000000000000000001", "0", ""},
+                         dgv.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray)
+            Assert.Equal("", dgv.Rows(1).Cells(8).Value)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub KomojiKana_MadeLarge()
+        Assert.Equal("ｱｲｳｴｵﾂﾔﾕﾖ ｷﾔﾂｼﾕ ャ", basBankData.Convert_KomojiKana("ｧｨｩｪｫｯｬｭｮ ｷｬｯｼｭ ャ"))
+    End Sub
+
+End Class
