@@ -177,4 +177,39 @@ Module basBankData
         Return GARROLIO_LeftB(strValue & Space(intWidth), intWidth)
     End Function
 
+    ' サーバー上の銀行データの日付（つながらなければ ""）
+    Public Function Check_Update_BankData() As String
+        Dim strRet As String = ""
+        Dim objRequest As System.Net.HttpWebRequest
+
+        Try
+            objRequest = System.Net.WebRequest.Create(strBankDataURL)
+            objRequest.Method = "HEAD"
+            objRequest.Timeout = 10000
+            Using objResponse As System.Net.HttpWebResponse = objRequest.GetResponse()
+                strRet = objResponse.LastModified.ToString("yyyy/MM/dd")
+            End Using
+        Catch ex As Exception
+            strRet = ""
+        End Try
+        Return strRet
+    End Function
+
+    ' 銀行データをプログラムのフォルダーへ bank.dat として保存
+    Public Function Download_BankData() As Integer
+        Dim intRet As Integer = -1
+        Dim strFile As String = System.IO.Path.Combine(basNetKyoutuu.Get_AppPath2(), "bank.dat")
+
+        Try
+            Using objClient As New System.Net.WebClient
+                objClient.DownloadFile(strBankDataURL, strFile)
+            End Using
+            MessageBox.Show(strFile & " に保存しました。", "ダウンロード完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            intRet = 0
+        Catch ex As Exception
+            MessageBox.Show("銀行データがダウンロードできません。" & vbCrLf & ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+        Return intRet
+    End Function
+
 End Module
