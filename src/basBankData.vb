@@ -51,6 +51,76 @@ Module basBankData
         Return sbText.ToString
     End Function
 
+    ' 銀行コード4桁＋支店コード3桁から「銀行名-支店名」（なければ ""）
+    Public Function Get_BankName_Compact(ByVal strCode As String) As String
+        Dim strRet As String = ""
+        Dim strSQL As String
+
+        Try
+            strSQL = "SELECT 銀行名,支店名 FROM 銀行マスタ WHERE 銀行コード='" & Left(strCode, 4).Replace("'", "''") & _
+                     "' AND 支店コード='" & Mid(strCode, 5, 3).Replace("'", "''") & "'"
+            If basADOdotNet.Execute_Query_Compact2(strSQL, 1) = 0 Then
+                If basADOdotNet.SqlCeResultSet.Read Then
+                    strRet = basADOdotNet.SqlCeResultSet("銀行名").ToString.Trim & "-" & basADOdotNet.SqlCeResultSet("支店名").ToString.Trim
+                End If
+                basADOdotNet.SqlCeResultSet.Close()
+            End If
+        Catch ex As Exception
+            strRet = ""
+        End Try
+        Return strRet
+    End Function
+
+    ' 委託者情報の読込（Compact）
+    Public Function Get_UserKozaInfo_Compact() As Integer
+        Dim intRet As Integer = -1
+
+        Try
+            If basADOdotNet.Execute_Query_Compact2("SELECT * FROM 委託者情報", 1) = 0 Then
+                If basADOdotNet.SqlCeResultSet.Read Then
+                    intRet = Set_UserKozaInfo(basADOdotNet.SqlCeResultSet)
+                End If
+                basADOdotNet.SqlCeResultSet.Close()
+            End If
+        Catch ex As Exception
+            intRet = -1
+        End Try
+        Return intRet
+    End Function
+
+    ' 委託者情報の読込（SQL Server）
+    Public Function Get_UserKozaInfo() As Integer
+        Dim intRet As Integer = -1
+
+        Try
+            If basADOdotNet.Execute_Query("SELECT * FROM 委託者情報", 1) = 0 Then
+                If basADOdotNet.sqlDataRdr.Read Then
+                    intRet = Set_UserKozaInfo(basADOdotNet.sqlDataRdr)
+                End If
+                basADOdotNet.sqlDataRdr.Close()
+            End If
+        Catch ex As Exception
+            intRet = -1
+        End Try
+        Return intRet
+    End Function
+
+    Private Function Set_UserKozaInfo(ByVal objRdr As Object) As Integer
+        strUserBankItakuNumber = objRdr("委託者コード").ToString.Trim
+        strUserBankItakuName = objRdr("委託者名").ToString.Trim
+        strUserBankCode = objRdr("取引銀行番号").ToString.Trim
+        strUserBankName = objRdr("取引銀行名").ToString.Trim
+        strUserBankShitenCode = objRdr("取引支店番号").ToString.Trim
+        strUserBankShitenName = objRdr("取引支店名").ToString.Trim
+        strUserBankKozaSyubetu = objRdr("預金種別").ToString.Trim
+        strUserBankKozaNumber = objRdr("預金番号").ToString.Trim
+        strUserBankFileName = objRdr("ファイル名").ToString.Trim
+        strUserBankDataSet = objRdr("データセット名").ToString.Trim
+        strUserBankSyubetuCodde = objRdr("種別コード").ToString.Trim
+        strUserBankSaveForder = objRdr("仮保存場所").ToString.Trim
+        Return 0
+    End Function
+
     ' 全銀 口座振替依頼ファイルの作成（120バイト＋CRLF、Shift_JIS）
     Public Function Create_ZenginFD2(ByVal dgvData As DataGridView, ByVal intKokyaku As Integer, ByVal intBank As Integer, _
                                      ByVal intShiten As Integer, ByVal intSyumoku As Integer, ByVal intKoza As Integer, _

@@ -1,11 +1,14 @@
 Imports Houkan2Bank
 
+' The consignor globals are shared state: the tests run in the own-DB collection, one at a time.
+<Collection("basADOdotNet")>
 Public Class BankDataTests
+    Inherits AdoTestBase
 
     Private ReadOnly sjis As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
 
     ' frmMain の dgvData2 と同じ列位置の表（1 顧客番号, 3 銀行, 4 支店, 7 種目, 8 口座, 9 名義, 10 請求額, 11 加算額, 14 開始日）
-    Private Function Make_RequestFile(ByVal strDir As String) As String
+    Private Function Make_RequestFile() As String
         Dim dgv As New DataGridView With {.AllowUserToAddRows = False}
         Dim strFile As String = Path.Combine(strDir, "furikae.txt")
         For i = 0 To 14
@@ -29,19 +32,14 @@ Public Class BankDataTests
         Return strFile
     End Function
 
-    Private Function New_TempDir() As String
-        Dim strDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(strDir)
-        Return strDir
-    End Function
-
     <Fact>
-    Public Sub RequestFile_HeaderDataTrailerEnd()
-        Dim strLines() As String = File.ReadAllText(Make_RequestFile(New_TempDir()), sjis).Split({vbCrLf}, StringSplitOptions.None)
+    Public Sub Job11_RequestFile_HeaderDataTrailerEnd()
+        Dim strLines() As String = File.ReadAllText(Make_RequestFile(), sjis).Split({vbCrLf}, StringSplitOptions.None)
 
         Assert.Equal(7, strLines.Length)
         Assert.Equal("", strLines(6))
         Assert.All(strLines.Take(6), Sub(s) Assert.Equal(120, basVBString.GARROLIO_LenB(s)))
+        ' 種別コード 91（未設定）、全角の取引銀行名はスペース
         Assert.Equal("1910" & "1234567890" & "ｶ)ﾃｽﾄｶﾝｺﾞ".PadRight(40) & "1227" & "0001" & Space(15) & "100" & "ﾎﾝﾃﾝ".PadRight(15) &
                      "1" & "7654321" & Space(17), strLines(0))
         Assert.Equal("2" & "0005" & Space(15) & "001" & Space(15) & Space(4) & "1" & "1111111" & "ﾔﾏﾀﾞ ﾀﾛｳ".PadRight(30) &
@@ -54,34 +52,69 @@ Public Class BankDataTests
     End Sub
 
     <Fact>
-    Public Sub ResultFile_ReadsBackWithAndWithoutLineBreaks()
-        Dim strDir As String = New_TempDir()
-        Dim strFile As String = Make_RequestFile(strDir)
+    Public Sub Job14_ResultFile_ReadsBackWithAndWithoutLineBreaks()
+        Dim strFile As String = Make_RequestFile()
         Dim strOneLine As String = Path.Combine(strDir, "oneline.txt")
         File.WriteAllBytes(strOneLine, File.ReadAllBytes(strFile).Where(Function(b) b <> 13 AndAlso b <> 10).ToArray)
 
         For Each strName In {strFile, strOneLine}
-            Dim dgv As New DataGridView With {.AllowUserToAddRows = False}
-            For i = 0 To 13
-                dgv.Columns.Add("c" & i, "c" & i)
-            Next
-            dgv.Rows.Add("x")
-            Assert.Equal(0, basBankData.Get_ZenginFDHead(strName))
-            Assert.Equal({"1", "1234567890", "ｶ)ﾃｽﾄｶﾝｺﾞ", "0001", "100", "1227", "1", "7654321"},
-                         {basBankData.strZenginHeadDatakubun, basBankData.strZenginHeadItakuCode, basBankData.strZenginHeadItakuName,
-                          basBankData.strZenginHeadBankCode, basBankData.strZenginHeadShitenCode, basBankData.strZenginHeadHikiotoshi,
-                          basBankData.strZenginHeadYokinSyumoku, basBankData.strZenginHeadYokinNumber})
-            Assert.Equal(0, basBankData.Get_ZenginFDData2Dgv(strName, dgv))
-            Assert.Equal(3, dgv.Rows.Count)
-            Assert.Equal({"2", "0005", "", "001", "", "", "1", "1111111", "ﾔﾏﾀﾞ ﾀﾛｳ", "0000005100", "1", "00000000000000000001", "0", ""},
-                         dgv.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray)
-            Assert.Equal("", dgv.Rows(1).Cells(8).Value)
+            Using frm As New frmBankResult
+                frm.Show()
+                frm.txtFileName.Text = strName
+                frm.cmdGet.PerformClick()
+                Assert.Equal({"1", "1234567890", "ｶ)ﾃｽﾄｶﾝｺﾞ", "0001", "100", "1227", "普通", "7654321"},
+                             {frm.lbDataKubun.Text, frm.lbItakuCode.Text, frm.lbItakuName.Text, frm.lbBankCode.Text,
+                              frm.lbShitenCode.Text, frm.lbHikiotoshiDay.Text, frm.lbKozaCode.Text, frm.lbKozaNumber.Text})
+                Assert.Equal(3, frm.dgvData.Rows.Count)
+                Assert.Equal({"2", "0005", "", "001", "", "", "1", "1111111", "ﾔﾏﾀﾞ ﾀﾛｳ", "0000005100", "1", "00000000000000000001", "0", ""},
+                             frm.dgvData.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray)
+                Assert.Equal("", frm.dgvData.Rows(1).Cells(8).Value)
+            End Using
         Next
     End Sub
 
     <Fact>
     Public Sub KomojiKana_MadeLarge()
         Assert.Equal("ｱｲｳｴｵﾂﾔﾕﾖ ｷﾔﾂｼﾕ ャ", basBankData.Convert_KomojiKana("ｧｨｩｪｫｯｬｭｮ ｷｬｯｼｭ ャ"))
+    End Sub
+
+    <Fact>
+    Public Sub BankName_FoundOrEmpty()
+        Assert.Equal(0, basADOdotNet.DB_Open_Compact())
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact2("INSERT INTO 銀行マスタ (金融機関コード,銀行コード,支店コード,銀行名,銀行フリガナ,支店名,支店フリガナ,表示フラグ) " &
+                                                            "VALUES ('0001100','0001','100','みずほ銀行','ﾐｽﾞﾎ','東京営業部','ﾄｳｷﾖｳ',1)", 0))
+        Assert.Equal("みずほ銀行-東京営業部", basBankData.Get_BankName_Compact("0001100"))
+        Assert.Equal("", basBankData.Get_BankName_Compact("0001101"))
+    End Sub
+
+    <Fact>
+    Public Sub Job4_ConsignorSavedByfrmOptionBank2_LoadsIntoGlobals()
+        Using frm As New frmOptionBank2
+            frm.Show()
+            frm.txtUserBankItakuNumber.Text = "1234567890"
+            frm.txtUserBankItakuName.Text = "ｶ)ﾃｽﾄｶﾝｺﾞ"
+            frm.txtUserBankCode.Text = "0001"
+            frm.lbBankName.Text = "みずほ銀行"
+            frm.txtUserBankShitenCode.Text = "100"
+            frm.lbShitenName.Text = "東京営業部"
+            frm.cmbUserBankKozaSyubetu.Text = "2-当座預金"
+            frm.txtUserBankKozaNumber.Text = "7654321"
+            frm.txtUserBankFileName.Text = "furikae.txt"
+            frm.txtUserBankDataSet.Text = "DS1"
+            frm.txtUserBankSyubetuCode.Text = "91"
+            frm.txtUserBankSaveForder.Text = strDir
+            frm.cmdSave.PerformClick()
+        End Using
+        basBankData.strUserBankItakuNumber = ""
+        basBankData.strUserBankSaveForder = ""
+
+        Assert.Equal(0, basADOdotNet.DB_Open_Compact())
+        Assert.Equal(0, basBankData.Get_UserKozaInfo_Compact())
+        Assert.Equal({"1234567890", "ｶ)ﾃｽﾄｶﾝｺﾞ", "0001", "みずほ銀行", "100", "東京営業部", "2", "7654321", "furikae.txt", "DS1", "91", strDir},
+                     {basBankData.strUserBankItakuNumber, basBankData.strUserBankItakuName, basBankData.strUserBankCode,
+                      basBankData.strUserBankName, basBankData.strUserBankShitenCode, basBankData.strUserBankShitenName,
+                      basBankData.strUserBankKozaSyubetu, basBankData.strUserBankKozaNumber, basBankData.strUserBankFileName,
+                      basBankData.strUserBankDataSet, basBankData.strUserBankSyubetuCodde, basBankData.strUserBankSaveForder})
     End Sub
 
 End Class
