@@ -71,9 +71,9 @@ Module basADOdotNet
         Return Run_Compact(cnCompact, strSQL, 0, SqlCeResultSet)
     End Function
 
-    'intMode 0=更新系、1・2=SqlCeResultSetへ読込
-    Public Function Execute_Query_Compact2(ByVal strSQL As String, ByVal intMode As Integer) As Integer
-        Return Run_Compact(cnCompact, strSQL, intMode, SqlCeResultSet)
+    'intMode 0=更新系、1・2=SqlCeResultSetへ読込　objParam(i)はSQLの@p{i}の値
+    Public Function Execute_Query_Compact2(ByVal strSQL As String, ByVal intMode As Integer, Optional ByVal objParam() As Object = Nothing) As Integer
+        Return Run_Compact(cnCompact, strSQL, intMode, SqlCeResultSet, objParam)
     End Function
 
     '２つ目の接続でSqlCeResultSet2へ
@@ -103,9 +103,14 @@ Module basADOdotNet
         End Try
     End Function
 
-    Private Function Run_Compact(ByVal cn As SqlServerCe.SqlCeConnection, ByVal strSQL As String, ByVal intMode As Integer, ByRef rs As SqlServerCe.SqlCeResultSet) As Integer
+    Private Function Run_Compact(ByVal cn As SqlServerCe.SqlCeConnection, ByVal strSQL As String, ByVal intMode As Integer, ByRef rs As SqlServerCe.SqlCeResultSet, Optional ByVal objParam() As Object = Nothing) As Integer
         Try
             Dim cmd As New SqlServerCe.SqlCeCommand(strSQL, cn)
+            If objParam IsNot Nothing Then
+                For i As Integer = 0 To objParam.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i.ToString, objParam(i))
+                Next
+            End If
             If intMode = 0 Then
                 cmd.ExecuteNonQuery()
             Else

@@ -53,6 +53,9 @@ Namespace Global.SqliteStandIn
         Private ReadOnly strSQL As String
         Private ReadOnly cnOwner As ConnectionBase
 
+        ' Named parameters (@name), bound to the SQLite command when it runs.
+        Public ReadOnly Parameters As New ParameterCollection
+
         Friend Sub New(ByVal commandText As String, ByVal connection As ConnectionBase)
             strSQL = rxDate.Replace(commandText, Function(m) Date.Parse(m.Groups(2).Value, CultureInfo.InvariantCulture).ToString("\'yyyy-MM-dd HH:mm:ss\'", CultureInfo.InvariantCulture))
             cnOwner = connection
@@ -60,13 +63,24 @@ Namespace Global.SqliteStandIn
 
         Public Function ExecuteNonQuery() As Integer
             Using cmd As New SqliteCommand(strSQL, cnOwner.cn)
+                cmd.Parameters.AddRange(Parameters.lstParam.ToArray)
                 Return cmd.ExecuteNonQuery()
             End Using
         End Function
 
         Friend Function Execute_Reader() As SqliteDataReader
-            Return New SqliteCommand(strSQL, cnOwner.cn).ExecuteReader()
+            Dim cmd As New SqliteCommand(strSQL, cnOwner.cn)
+            cmd.Parameters.AddRange(Parameters.lstParam.ToArray)
+            Return cmd.ExecuteReader()
         End Function
+    End Class
+
+    Public Class ParameterCollection
+        Friend ReadOnly lstParam As New List(Of SqliteParameter)
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            lstParam.Add(New SqliteParameter(parameterName, value))
+        End Sub
     End Class
 
     Public MustInherit Class ReaderBase
