@@ -77,6 +77,10 @@ Public Class frmUserIchiran
                 AddHandler pdPrint.PrintPage, AddressOf pdPrint_PrintPage
                 intWPrintRow = 0
                 pdPrint.DocumentName = Me.Text
+                'インストールされていない名前を渡すとMonoは例外（NullReference）になるので先に調べる
+                If Not System.Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).Contains(cmbPrinter.Text) Then
+                    Throw New System.Drawing.Printing.InvalidPrinterException(pdPrint.PrinterSettings)
+                End If
                 pdPrint.PrinterSettings.PrinterName = cmbPrinter.Text
                 pdPrint.DefaultPageSettings.Landscape = True
 
@@ -103,29 +107,33 @@ Public Class frmUserIchiran
     ''' </summary>
     Private Sub pdPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim sngX As Single
-        Dim sngY As Single = e.MarginBounds.Top
-        Dim sngRate As Single = e.MarginBounds.Width / dgvData.Columns.GetColumnsWidth(DataGridViewElementStates.None)
         Dim blnHeader As Boolean = True
         Dim strText As String
 
-        Using fntPrint As New Font(dgvData.Font.FontFamily, 8)
+        'MonoはGraphicsの単位に関係なく文字をポイントで置くので、単位をポイントにそろえる（余白は1/100インチ）
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim rctPage As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        Dim sngY As Single = rctPage.Top
+        Dim sngRate As Single = rctPage.Width / dgvData.Columns.Cast(Of DataGridViewColumn).Sum(Function(c) c.Width)
+
+        Using fntPrint As New Font(dgvData.Font.FontFamily, 8), sfCell As New StringFormat(StringFormatFlags.NoWrap)
             Dim sngHeight As Single = fntPrint.GetHeight(e.Graphics) * 1.5F
             Do
-                sngX = e.MarginBounds.Left
+                sngX = rctPage.Left
                 For Each c As DataGridViewColumn In dgvData.Columns
                     If blnHeader Then
                         strText = c.HeaderText
                     Else
                         strText = Convert.ToString(dgvData.Rows(intWPrintRow).Cells(c.Index).Value)
                     End If
-                    e.Graphics.DrawString(strText, fntPrint, Brushes.Black, New RectangleF(sngX, sngY, c.Width * sngRate, sngHeight))
+                    e.Graphics.DrawString(strText, fntPrint, Brushes.Black, New RectangleF(sngX, sngY, c.Width * sngRate, sngHeight), sfCell)
                     sngX += c.Width * sngRate
                 Next
                 sngY += sngHeight
-                e.Graphics.DrawLine(Pens.Black, e.MarginBounds.Left, sngY, e.MarginBounds.Right, sngY)
+                e.Graphics.DrawLine(Pens.Black, rctPage.Left, sngY, rctPage.Right, sngY)
                 If Not blnHeader Then intWPrintRow += 1
                 blnHeader = False
-            Loop While intWPrintRow < dgvData.Rows.Count AndAlso sngY + sngHeight <= e.MarginBounds.Bottom
+            Loop While intWPrintRow < dgvData.Rows.Count AndAlso sngY + sngHeight <= rctPage.Bottom
         End Using
 
         '最終ページの後は先頭に戻す（プレビューの印刷ボタンでもう一度描くため）
