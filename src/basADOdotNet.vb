@@ -103,7 +103,9 @@ Module basADOdotNet
         End Try
     End Function
 
-    Private Function Run_Compact(ByVal cn As SqlServerCe.SqlCeConnection, ByVal strSQL As String, ByVal intMode As Integer, ByRef rs As SqlServerCe.SqlCeResultSet, Optional ByVal objParam() As Object = Nothing) As Integer
+    Private Function Run_Compact(ByRef cn As SqlServerCe.SqlCeConnection, ByVal strSQL As String, ByVal intMode As Integer, ByRef rs As SqlServerCe.SqlCeResultSet, Optional ByVal objParam() As Object = Nothing) As Integer
+        '閉じた後（他の画面を閉じた時など）でも実行できるように開く
+        Open_Compact(cn)
         Try
             Dim cmd As New SqlServerCe.SqlCeCommand(strSQL, cn)
             If objParam IsNot Nothing Then
@@ -155,6 +157,7 @@ Module basADOdotNet
 
     'intMode 0=更新系、1・2=sqlDataRdrへ読込
     Public Function Execute_Query(ByVal strSQL As String, ByVal intMode As Integer) As Integer
+        DB_Open_SQL()
         Try
             Dim cmd As New SqlClient.SqlCommand(strSQL, cnSQL)
             If intMode = 0 Then
@@ -216,6 +219,7 @@ Module basADOdotNet
 
     'intMode 1=OledbDataRdrへ読込（0/-1）、0=更新系（件数/-1）
     Public Function Execute_Query_OleDB(ByVal strSQL As String, ByVal intMode As Integer) As Integer
+        DB_Open_ACCESS2007()
         Try
             Dim cmd As New OleDb.OleDbCommand(strSQL, cnAccess)
             If intMode = 0 Then

@@ -165,7 +165,6 @@ Partial Class frmMain
         '
         'mnuMasterPatientGet
         '
-        Me.mnuMasterPatientGet.Enabled = False
         Me.mnuMasterPatientGet.Name = "mnuMasterPatientGet"
         Me.mnuMasterPatientGet.Size = New System.Drawing.Size(191, 22)
         Me.mnuMasterPatientGet.Text = "利用者データ取得(&G)"

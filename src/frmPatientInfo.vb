@@ -567,7 +567,7 @@ Public Class frmPatientInfo
             If txtBankCode.Text.Length = 4 AndAlso txtShitenCode.Text.Length = 3 Then
                 wBankName = basBankData.Get_BankName_Compact(txtBankCode.Text & txtShitenCode.Text)
                 If wBankName.Length > 0 Then
-                    lbBank.Text = wBankName
+                    lbBank.Text = wBankName.Replace("-"c, " "c)
                 Else
                     lbBank.Text = ""
                 End If

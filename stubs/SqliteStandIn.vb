@@ -6,9 +6,35 @@ Imports Mono.Data.Sqlite
 
 Namespace Global.SqliteStandIn
 
+    ' Access and SQL Server (Japanese collation) compare kana in LIKE whatever their kind and width:
+    ' 'や%' finds やまだ, ヤマダ and ﾔﾏﾀﾞ. SQLite's own LIKE does not, so LIKE is taken over here.
+    <SqliteFunction(Name:="like", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Public Class KanaLike
+        Inherits SqliteFunction
+
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If IsDBNull(args(0)) OrElse IsDBNull(args(1)) Then Return DBNull.Value
+            Dim strPattern As String = "^" & Regex.Escape(Fold(CStr(args(0)))).Replace("%", ".*").Replace("_", ".") & "$"
+            Return If(Regex.IsMatch(Fold(CStr(args(1))), strPattern, RegexOptions.Singleline), 1, 0)
+        End Function
+
+        ' Half-width to full-width (ﾀﾞ to ダ), hiragana to katakana, upper case.
+        Private Shared Function Fold(ByVal strText As String) As String
+            Dim chars() As Char = strText.Normalize(Text.NormalizationForm.FormKC).ToUpperInvariant.ToCharArray
+            For i As Integer = 0 To chars.Length - 1
+                If chars(i) >= "ぁ"c AndAlso chars(i) <= "ゖ"c Then chars(i) = ChrW(AscW(chars(i)) + &H60)
+            Next
+            Return New String(chars)
+        End Function
+    End Class
+
     Public MustInherit Class ConnectionBase
         Friend cn As SqliteConnection
         Private ReadOnly strConnection As String
+
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(KanaLike))
+        End Sub
 
         Friend Sub New(ByVal connectionString As String)
             strConnection = connectionString
