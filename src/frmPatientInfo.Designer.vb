@@ -152,7 +152,6 @@ Partial Class frmPatientInfo
         Me.cmdPrint.TabIndex = 4
         Me.cmdPrint.Text = "一覧表(&P)"
         Me.cmdPrint.UseVisualStyleBackColor = True
-        Me.cmdPrint.Visible = False
         '
         'cmdClose
         '
