@@ -1,6 +1,6 @@
 Imports Houkan2Bank
 
-''' <summary>A temp copy of the shipped Houkan2Bank.sdf as the own DB; closes every connection after the test.</summary>
+''' <summary>A new own DB from the shipped schema in a temp folder; closes every connection after the test.</summary>
 Public MustInherit Class AdoTestBase
     Implements IDisposable
 
@@ -9,10 +9,12 @@ Public MustInherit Class AdoTestBase
 
     Protected Sub New()
         Directory.CreateDirectory(strDir)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Houkan2Bank.sdf"), strSdf)
+        File.WriteAllBytes(strSdf, New Byte() {})
         basADOdotNet.strDBFileNameCE = strSdf
         basADOdotNet.strSQLCEPassword = ""
         basADOdotNet.strConnectionStringCE = basADOdotNet.Create_Connection_Compact()
+        basADOdotNet.Execute_Query_Compact(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Houkan2Bank.sql")), 0)
+        basADOdotNet.DB_Close_Compact()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
