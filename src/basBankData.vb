@@ -57,9 +57,8 @@ Module basBankData
         Dim strSQL As String
 
         Try
-            strSQL = "SELECT 銀行名,支店名 FROM 銀行マスタ WHERE 銀行コード='" & Left(strCode, 4).Replace("'", "''") & _
-                     "' AND 支店コード='" & Mid(strCode, 5, 3).Replace("'", "''") & "'"
-            If basADOdotNet.Execute_Query_Compact2(strSQL, 1) = 0 Then
+            strSQL = "SELECT 銀行名,支店名 FROM 銀行マスタ WHERE 銀行コード=@p0 AND 支店コード=@p1"
+            If basADOdotNet.Execute_Query_Compact2(strSQL, 1, {Left(strCode, 4), Mid(strCode, 5, 3)}) = 0 Then
                 If basADOdotNet.SqlCeResultSet.Read Then
                     strRet = basADOdotNet.SqlCeResultSet("銀行名").ToString.Trim & "-" & basADOdotNet.SqlCeResultSet("支店名").ToString.Trim
                 End If

@@ -20,27 +20,19 @@ Module basNetKyoutuu
 
     'ファイルを開くダイアログ（キャンセル時は""）
     Public Function Get_FileName(ByVal strDefaultName As String, ByVal strForder As String, ByVal strFilter As String, ByVal strTitle As String) As String
-        Dim strRet As String = ""
-        Try
-            Using dlg As New OpenFileDialog
-                dlg.FileName = strDefaultName
-                dlg.Filter = strFilter
-                dlg.Title = strTitle
-                If System.IO.File.Exists(strForder) Then strForder = System.IO.Path.GetDirectoryName(strForder)
-                If System.IO.Directory.Exists(strForder) Then dlg.InitialDirectory = strForder
-                If dlg.ShowDialog() = DialogResult.OK Then strRet = dlg.FileName
-            End Using
-        Catch ex As Exception
-            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        End Try
-        Return strRet
+        Return Show_FileDialog(New OpenFileDialog, strDefaultName, strForder, strFilter, strTitle)
     End Function
 
     '名前を付けて保存ダイアログ（キャンセル時は""）
     Public Function Save_FileName(ByVal strDefaultName As String, ByVal strForder As String, ByVal strFilter As String, ByVal strTitle As String) As String
+        Return Show_FileDialog(New SaveFileDialog, strDefaultName, strForder, strFilter, strTitle)
+    End Function
+
+    'フォルダーにファイルのパスが来たら、そのファイルのフォルダーから始める
+    Private Function Show_FileDialog(ByVal dlg As FileDialog, ByVal strDefaultName As String, ByVal strForder As String, ByVal strFilter As String, ByVal strTitle As String) As String
         Dim strRet As String = ""
         Try
-            Using dlg As New SaveFileDialog
+            Using dlg
                 dlg.FileName = strDefaultName
                 dlg.Filter = strFilter
                 dlg.Title = strTitle
