@@ -106,6 +106,10 @@ Public Class AdoAccessTests
             frm.cmdSearch.PerformClick()
             Assert.Equal(1, frm.dgvData.Rows.Count)
             Assert.Equal("佐藤花子", frm.dgvData.Rows(0).Cells(1).Value)
+            ' Half-width kana find the full-width kana, as Access's Japanese LIKE does.
+            frm.txtSName.Text = "ﾔﾏﾀﾞ"
+            frm.cmdSearch.PerformClick()
+            Assert.Equal("山田太郎", frm.dgvData.Rows(0).Cells(1).Value)
         End Using
     End Sub
 

@@ -84,11 +84,12 @@ Public Class AdoCompactTests
     End Sub
 
     <Fact>
-    Public Sub FailedStatementOrQueryGivesMinusOne()
-        Assert.Equal(-1, basADOdotNet.Execute_Query_Compact("UPDATE 設定 SET 無い列=1", 0))
+    Public Sub FailedStatementOrQueryGivesMinusOne_AClosedConnectionReopens()
         Assert.Equal(0, basADOdotNet.DB_Open_Compact())
         Assert.Equal(-1, basADOdotNet.Execute_Query_Compact("UPDATE 設定 SET 無い列=1", 0))
         Assert.Equal(-1, basADOdotNet.Execute_Query_Compact2("SELECT * FROM 無い表", 1))
+        ' 委託者情報 and 銀行マスタ close the main connection as they close; the main window still reads.
+        Assert.Equal(0, basADOdotNet.DB_Close_Compact())
         Assert.Equal(0, basADOdotNet.Execute_Query_Compact2("SELECT * FROM 設定 WHERE ID=1", 1))
         Assert.True(basADOdotNet.SqlCeResultSet.Read())
         Assert.Equal(1L, basADOdotNet.SqlCeResultSet("顧客番号"))

@@ -85,6 +85,14 @@ Public Class BankDataTests
                                                             "VALUES ('0001100','0001','100','みずほ銀行','ﾐｽﾞﾎ','東京営業部','ﾄｳｷﾖｳ',1)", 0))
         Assert.Equal("みずほ銀行-東京営業部", basBankData.Get_BankName_Compact("0001100"))
         Assert.Equal("", basBankData.Get_BankName_Compact("0001101"))
+
+        ' 利用者口座情報: the name shown from the codes splits at the space into 銀行名 and 支店名 when saved
+        Using frm As New frmPatientInfo
+            frm.txtBankCode.Text = "0001"
+            frm.txtShitenCode.Text = "100"
+            GetType(frmPatientInfo).GetMethod("txtShitenCode_LostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {Nothing, EventArgs.Empty})
+            Assert.Equal("みずほ銀行 東京営業部", frm.lbBank.Text)
+        End Using
     End Sub
 
     <Fact>
