@@ -6,7 +6,7 @@ Module basADOdotNet
     Public strDBFileNameCE As String = ""
     Public strSQLCEPassword As String = ""
     Public strDefaultFileName As String = "Houkan2Bank.sdf"
-    Public strConnectionStringAccess2007 As String = ""             '訪看鳥（Access）
+    Public strConnectionStringAccess2007 As String = ""             '請求ソフトのDB（Access）
 
     Public SqlCeResultSet As SqlServerCe.SqlCeResultSet
     Public SqlCeResultSet2 As SqlServerCe.SqlCeResultSet
@@ -174,7 +174,7 @@ Module basADOdotNet
     End Function
 
     '-------------------------------------------------------------------------------
-    '　Access 2007（訪看鳥）
+    '　Access 2007（請求ソフトのDB）
     '-------------------------------------------------------------------------------
     Public Function Create_Connection_Access2007(ByVal strFile As String, ByVal strPassword As String) As String
         Return "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & strFile & ";Jet OLEDB:Database Password=" & strPassword & ";"
