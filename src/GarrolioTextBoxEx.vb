@@ -1,23 +1,10 @@
 Namespace GarrolioTextBoxEx
 
     ''' <summary>
-    ''' フォーカス中は OnBackColor、フォーカスが外れたら OutBackColor を背景色にするTextBox
+    ''' フォーカス中は OnBackColor、フォーカスが外れたら OutBackColor を背景色にする TextBox（WakoTextBoxEx と同じ）
     ''' </summary>
     Public Class GarrolioTextBoxEx
-        Inherits TextBox
-
-        Public Property OnBackColor As Color = Color.White
-        Public Property OutBackColor As Color = Color.White
-
-        Protected Overrides Sub OnEnter(ByVal e As EventArgs)
-            Me.BackColor = OnBackColor
-            MyBase.OnEnter(e)
-        End Sub
-
-        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
-            Me.BackColor = OutBackColor
-            MyBase.OnLeave(e)
-        End Sub
+        Inherits WakoTextBoxEx.WakoTextBoxEx
 
     End Class
 

@@ -125,7 +125,7 @@ Module basNetKyoutuu
     End Function
 
     'インストール済みプリンター一覧をコンボに入れる　0=正常、-1=エラー
-    Public Function Add_PrinterName2WAKOComb(ByVal cmbWako As ComboBox) As Integer
+    Public Function Add_PrinterName2WAKOComb(ByVal cmbWako As WakoCombBoxEx.WakoComboBoxEx) As Integer
         Try
             cmbWako.Items.Clear()
             For Each strPrinter As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
