@@ -83,7 +83,8 @@ Module basADOdotNet
 
     Private Function Open_Compact(ByRef cn As SqlServerCe.SqlCeConnection) As Integer
         Try
-            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then Return 0
+            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open AndAlso cn.ConnectionString = strConnectionStringCE Then Return 0
+            Close_Compact(cn)
             cn = New SqlServerCe.SqlCeConnection(strConnectionStringCE)
             cn.Open()
             Return 0

@@ -40,6 +40,12 @@ Namespace Global.SqliteStandIn
             strConnection = connectionString
         End Sub
 
+        Public ReadOnly Property ConnectionString As String
+            Get
+                Return strConnection
+            End Get
+        End Property
+
         Public ReadOnly Property State As ConnectionState
             Get
                 If cn Is Nothing Then Return ConnectionState.Closed

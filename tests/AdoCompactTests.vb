@@ -31,6 +31,8 @@ Public Class AdoCompactTests
 
     <Fact>
     Public Sub Job2_SavedDatabaseIsFoundAtTheNextStart()
+        Dim strSdf2 = Path.Combine(strDir, "second.sdf")
+        File.Copy(strSdf, strSdf2)
         basADOdotNet.Get_Sys_Compact()
         Dim strKeepFile = basADOdotNet.strDBFileNameCE
         Dim strKeepPass = basADOdotNet.strSQLCEPassword
@@ -48,8 +50,18 @@ Public Class AdoCompactTests
             Assert.Equal(strSdf, basADOdotNet.strDBFileNameCE)
             Assert.Equal("pass", basADOdotNet.strSQLCEPassword)
             basADOdotNet.strConnectionStringCE = basADOdotNet.Create_Connection_Compact()
-            Assert.Equal(0, basADOdotNet.DB_Open_Compact())
-            Assert.Equal(0, basADOdotNet.DB_Close_Compact())
+            Assert.Equal(0, basADOdotNet.Execute_Query_Compact("UPDATE 設定 SET 加算額=5 WHERE ID=1", 0))
+
+            ' With the own DB open (as after 検索), a second saved file is the one the next query reads
+            ' and 接続確認's path on a missing file fails.
+            Using frm As New frmOptionDBCompact
+                frm.Show()
+                frm.txtDB.Text = strSdf2
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal(0, basADOdotNet.Execute_Query_Compact2("SELECT 加算額 FROM 設定 WHERE ID=1", 1))
+            Assert.True(basADOdotNet.SqlCeResultSet.Read())
+            Assert.Equal(0L, basADOdotNet.SqlCeResultSet("加算額"))
 
             basADOdotNet.strDBFileNameCE = Path.Combine(strDir, "none.sdf")
             basADOdotNet.strConnectionStringCE = basADOdotNet.Create_Connection_Compact()
