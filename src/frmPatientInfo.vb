@@ -690,6 +690,7 @@ Public Class frmPatientInfo
                     Me.txtKozaNumber.Text = basADOdotNet.SqlCeResultSet("口座番号").ToString.Trim
                     Me.txtKozaName.Text = basADOdotNet.SqlCeResultSet("預金者名").ToString.Trim
                     Me.txtUserNumber.Text = basADOdotNet.SqlCeResultSet("顧客番号").ToString.Trim
+                    If Not IsDBNull(basADOdotNet.SqlCeResultSet("加算額")) Then Me.txtKasanMoney.Text = basADOdotNet.SqlCeResultSet("加算額").ToString.Trim
                     If Not IsDBNull(basADOdotNet.SqlCeResultSet("開始日")) Then
                         Me.txtStartDay.Value = basADOdotNet.SqlCeResultSet("開始日")
                     Else

@@ -107,4 +107,26 @@ Public Class AdoCompactTests
         Assert.Equal(1L, basADOdotNet.SqlCeResultSet("顧客番号"))
     End Sub
 
+    <Fact>
+    Public Sub Job3_OptionsSavedAreReadAtTheNextStart()
+        Dim strHkn As String = Path.Combine(strDir, "data.hkn")
+        Using frm As New frmOption
+            frm.Show()
+            frm.txtKasanMoney.Text = "150"
+            frm.txtHoukanDB.Text = strHkn
+            frm.txtHikiotoshiDay.Text = "27"
+            frm.chkKokyakuNumber.Checked = False
+            frm.cmdSave.PerformClick()
+        End Using
+        basHoukan2Bank.intKasanKingaku = 0
+        basHoukan2Bank.strHoukanDBFileName = ""
+        basHoukan2Bank.strHikiotoshi = ""
+        basHoukan2Bank.intKokyakuNumber = 1
+
+        basHoukan2Bank.Get_Sys()
+        Dim objRead() As Object = {basHoukan2Bank.intKasanKingaku, basHoukan2Bank.strHoukanDBFileName, basHoukan2Bank.strHikiotoshi, basHoukan2Bank.intKokyakuNumber}
+        basHoukan2Bank.intKokyakuNumber = 1
+        Assert.Equal(New Object() {150, strHkn, "27", 0}, objRead)
+    End Sub
+
 End Class

@@ -125,4 +125,47 @@ Public Class BankDataTests
                       basBankData.strUserBankDataSet, basBankData.strUserBankSyubetuCodde, basBankData.strUserBankSaveForder})
     End Sub
 
+    <Fact>
+    Public Sub Job5_BankFileListedFieldByField()
+        Dim strFile As String = Path.Combine(strDir, "bank.dat")
+        File.WriteAllText(strFile, "0001100,0001,100,みずほ銀行,東京営業部,ﾐｽﾞﾎ,ﾄｳｷﾖｳ" & vbCrLf & "0009123,0009,123,三井住友銀行,新宿,ﾐﾂｲｽﾐﾄﾓ,ｼﾝｼﾞﾕｸ" & vbCrLf, sjis)
+        Using frm As New frmBankMaster
+            frm.Show()
+            frm.txtSName.Text = strFile
+            frm.cmdGet.PerformClick()
+            Assert.Equal(2, frm.dgvData.Rows.Count)
+            Assert.Equal({"0009", "三井住友銀行", "123", "新宿", "ﾐﾂｲｽﾐﾄﾓ", "ｼﾝｼﾞﾕｸ", "0009123"},
+                         frm.dgvData.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job6_BankSearchByCodeOrNamePrefix_HiddenRowsOnlyWithAll()
+        For Each s In {"('0001100','0001','100','みずほ銀行','ﾐｽﾞﾎ','東京営業部','ﾄｳｷﾖｳ',1)",
+                       "('0001200','0001','200','みずほ銀行','ﾐｽﾞﾎ','大阪','ｵｵｻｶ',0)",
+                       "('0009123','0009','123','三井住友銀行','ﾐﾂｲｽﾐﾄﾓ','新宿','ｼﾝｼﾞﾕｸ',1)"}
+            Assert.Equal(0, basADOdotNet.Execute_Query_Compact("INSERT INTO 銀行マスタ (金融機関コード,銀行コード,支店コード,銀行名,銀行フリガナ,支店名,支店フリガナ,表示フラグ) VALUES " & s, 0))
+        Next
+        basBankData.strNowBankCode = ""
+        basBankData.strNowBankCode2 = ""
+
+        Using frm As New frmBankSearch
+            frm.Show()
+            Dim Search = Function(strCode As String, strName As String) As String
+                             frm.txtSCode.Text = strCode
+                             frm.txtSName.Text = strName
+                             frm.cmdSearch.PerformClick()
+                             Return String.Join(",", frm.dgvData.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "-" & CStr(r.Cells(2).Value)))
+                         End Function
+            Assert.Equal("0001-100", Search("0001", ""))
+            frm.chkAll.Checked = True
+            Assert.Equal("0001-200,0001-100", Search("0001", ""))
+            Assert.Equal("0009-123", Search("", "三井"))
+            Assert.Equal("0009-123", Search("", "ﾐﾂｲ"))
+
+            frm.cmdOK.PerformClick()
+        End Using
+        Assert.Equal({"0009", "三井住友銀行", "123", "新宿"}, {basBankData.strNowBankCode, basBankData.strNowBankName, basBankData.strNowBankCode2, basBankData.strNowBankName2})
+    End Sub
+
 End Class
