@@ -30,21 +30,15 @@ Namespace Global.SqliteStandIn
 
     Public MustInherit Class ConnectionBase
         Friend cn As SqliteConnection
-        Private ReadOnly strConnection As String
+        Public ReadOnly Property ConnectionString As String
 
         Shared Sub New()
             SqliteFunction.RegisterFunction(GetType(KanaLike))
         End Sub
 
         Friend Sub New(ByVal connectionString As String)
-            strConnection = connectionString
+            Me.ConnectionString = connectionString
         End Sub
-
-        Public ReadOnly Property ConnectionString As String
-            Get
-                Return strConnection
-            End Get
-        End Property
 
         Public ReadOnly Property State As ConnectionState
             Get
@@ -56,7 +50,7 @@ Namespace Global.SqliteStandIn
         ' Data Source is the SQLite file, which must exist and be a database; Mode=Read opens it
         ' read-only; the password is ignored (SQLite keeps none).
         Public Sub Open()
-            Dim csb As New Common.DbConnectionStringBuilder With {.ConnectionString = strConnection}
+            Dim csb As New Common.DbConnectionStringBuilder With {.ConnectionString = Me.ConnectionString}
             Dim scsb As New SqliteConnectionStringBuilder With {.DataSource = CStr(csb("Data Source")).Replace("\", "/"), .FailIfMissing = True}
             scsb.ReadOnly = csb.ContainsKey("Mode") AndAlso String.Equals(CStr(csb("Mode")).Trim, "Read", StringComparison.OrdinalIgnoreCase)
             cn = New SqliteConnection(scsb.ToString)
