@@ -135,7 +135,7 @@ Module basHoukan2Bank
                     Else
                         strPerSex = "女"
                     End If
-                    strPerBirth = OledbDataRdr("pat_birthday")
+                    strPerBirth = OledbDataRdr("pat_birthday").ToString
                     strYM = OledbDataRdr("ym").ToString
                     ' When plan_pts equals wi_lm_pts, the summed shares are used as they are.
                     If OledbDataRdr("plan_pts") = OledbDataRdr("wi_lm_pts") Then
@@ -254,7 +254,7 @@ NextKaigoData:
                     Else
                         strPerSex = "女"
                     End If
-                    strPerBirth = OledbDataRdr("pat_birthday")
+                    strPerBirth = OledbDataRdr("pat_birthday").ToString
                     strYM = OledbDataRdr("ym").ToString
                     strKingaku = OledbDataRdr("svc_pts_GT").ToString
 
@@ -339,7 +339,7 @@ NextKaigoData:
                     Else
                         strPerSex = "女"
                     End If
-                    strPerBirth = OledbDataRdr("pat_birthday")
+                    strPerBirth = OledbDataRdr("pat_birthday").ToString
                     strYM = OledbDataRdr("ym").ToString
                     strKingaku = OledbDataRdr("svc_pts_GT").ToString
                     If strKingaku.Trim = "0" Then
@@ -434,7 +434,7 @@ NextHokenData:
                     Else
                         strPerSex = "女"
                     End If
-                    strPerBirth = OledbDataRdr("pat_birthday")
+                    strPerBirth = OledbDataRdr("pat_birthday").ToString
                     strYM = OledbDataRdr("ym").ToString
                     strKingaku = OledbDataRdr("svc_pts_GT").ToString
                     If strKingaku.Trim = "0" Then
@@ -719,7 +719,7 @@ NextHokenData2:
         '
         Dim intRtn As Integer
         ' Writes the module globals back to the settings row with ID=1. Nothing is written if that
-        ' row does not exist, and errors are ignored.
+        ' row does not exist; a failed update is shown.
         Try
             Cursor.Current = Cursors.WaitCursor
 
@@ -752,6 +752,7 @@ NextHokenData2:
                         " WHERE ID=1"
 
             intRtn = Execute_Query_Compact(strsqlW, 0)
+            If intRtn <> 0 Then MessageBox.Show("設定が保存できません。", "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
 
         Catch ex As Exception

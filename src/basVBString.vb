@@ -12,7 +12,7 @@ Module basVBString
 		
 		enc = System.Text.Encoding.GetEncoding("Shift_JIS")
 		bytStr = enc.GetBytes(stTarget)
-		GARROLIO_LeftB = enc.GetString(bytStr, 0, iByteSize)
+		GARROLIO_LeftB = enc.GetString(bytStr, 0, Math.Min(iByteSize, bytStr.Length))
 	End Function
 	
 	' LenB を置き換える
@@ -52,9 +52,9 @@ Module basVBString
 		
 		enc = System.Text.Encoding.GetEncoding("Shift_JIS")
 		bytStr = enc.GetBytes(stTarget)
-		' Takes the last iByteSize bytes; a size larger than the byte length gives a negative
-		' index and GetString throws.
-		GARROLIO_RightB = enc.GetString(bytStr, bytStr.Length - iByteSize, iByteSize)
+		' Takes the last iByteSize bytes; a size larger than the byte length gives the whole
+		' string, as Right does.
+		GARROLIO_RightB = enc.GetString(bytStr, Math.Max(bytStr.Length - iByteSize, 0), Math.Min(iByteSize, bytStr.Length))
 	End Function
 	
 End Module

@@ -67,6 +67,8 @@ Public Class frmBankMaster
             Else
                 RtnCode = Execute_Query_Compact2(SQLw, 0)
             End If
+            ' A failed statement ends the rebuild with the error message below.
+            If RtnCode <> 0 Then Throw New Exception("銀行マスタを消去できません。")
 
             With dgvData
                 '新規データ作成
@@ -90,6 +92,7 @@ Public Class frmBankMaster
                     Else
                         RtnCode = Execute_Query_Compact2(SQLw & SQLw2, 0)
                     End If
+                    If RtnCode <> 0 Then Throw New Exception((i + 1).ToString & "行目が登録できません。")
 
                     ' Keeps the window responsive while thousands of rows are inserted.
                     Application.DoEvents()
@@ -157,7 +160,7 @@ Public Class frmBankMaster
 
     '  データセット
     Private Function Set_Data() As Integer
-        Dim reader As FileIO.TextFieldParser
+        Dim reader As FileIO.TextFieldParser = Nothing
         Dim fld() As String
         Dim i As Integer = 0
         Dim idx As Integer = 0                '初期行
@@ -226,6 +229,7 @@ Public Class frmBankMaster
             MessageBox.Show(ex.Message, "エラー発生", _
                MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
+        If reader IsNot Nothing Then reader.Close()
         Cursor.Current = Cursors.Default
         Return Set_Data
     End Function

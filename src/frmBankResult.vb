@@ -124,6 +124,11 @@ Public Class frmBankResult
             '
             ' 取り込みファイル名のチェック
             intRetCode = Get_ZenginFDHead(strFileName)
+            ' A file without a readable header is not loaded: the screen keeps what it showed.
+            If intRetCode <> 0 Then
+                MessageBox.Show("振替結果ファイルのヘッダーが読めません。", "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
             ' These module-level header fields are read only after Get_ZenginFDHead has run on the
             ' chosen file.
             lbDataKubun.Text = strZenginHeadDatakubun

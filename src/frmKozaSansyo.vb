@@ -62,7 +62,10 @@ Public Class frmKozaSansyo
             Exit Sub
         End If
 
+        ' No second search (or OK/cancel) while the file is read.
+        Me.Enabled = False
         ret = Set_Data()
+        Me.Enabled = True
 
     End Sub
 
@@ -96,7 +99,7 @@ Public Class frmKozaSansyo
 
         Dim returnCode As Integer = -1
 
-        Dim reader As FileIO.TextFieldParser
+        Dim reader As FileIO.TextFieldParser = Nothing
 
         Dim Count As Integer = 0
         Dim SkipCount As Integer = 0
@@ -183,6 +186,7 @@ Public Class frmKozaSansyo
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
+        If reader IsNot Nothing Then reader.Close()
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 

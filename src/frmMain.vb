@@ -73,6 +73,7 @@ Public Class frmMain
                 MessageBox.Show("作成・保存できませんでした。", "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -307,6 +308,7 @@ Public Class frmMain
             txtTaisyoMonth.Value = Date.Parse(Date.Today.ToString("yyyy/MM/01"))
             intRet = Set_Hikiotoshiday()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -571,7 +573,7 @@ Public Class frmMain
                 If intRet <> 0 Then
                     intResult = -1
                     MessageBox.Show("既存データが削除できません。", "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    Exit Function
+                    Return intResult
                 End If
             End If
 
@@ -594,6 +596,7 @@ Public Class frmMain
                     str1 = CStr(.Rows(I).Cells(11).Value)
                     strValues = " VALUES (" & str2 & "," & str3 & "," & str4 & "," & str8 & "," & str11 & "," & str12 & "," & str7 & "," & str9 & "," & str10 & "," & str1 & "," & str5 & "," & str6 & "," & str13 & ")"
                     intRet = basADOdotNet.Execute_Query_Compact(strSQL & strValues, 0)
+                    If intRet <> 0 Then Return -1
                 Next
             End With
 
@@ -659,7 +662,7 @@ Public Class frmMain
                             .Rows(intCount).Cells(1).Value = basADOdotNet.SqlCeResultSet("利用者名").ToString
                             .Rows(intCount).Cells(2).Value = basADOdotNet.SqlCeResultSet("利用者カナ").ToString
                             .Rows(intCount).Cells(3).Value = basADOdotNet.SqlCeResultSet("利用者性別").ToString
-                            .Rows(intCount).Cells(4).Value = basNetKyoutuu.Convert_Date_Wareki(CDate(basADOdotNet.SqlCeResultSet("利用者生年月日")), 3)
+                            If Not IsDBNull(basADOdotNet.SqlCeResultSet("利用者生年月日")) Then .Rows(intCount).Cells(4).Value = basNetKyoutuu.Convert_Date_Wareki(CDate(basADOdotNet.SqlCeResultSet("利用者生年月日")), 3)
                             strWDate = basADOdotNet.SqlCeResultSet("請求月").ToString
                             .Rows(intCount).Cells(5).Value = strWDate.Replace("0:00:00", "").Trim
                             .Rows(intCount).Cells(6).Value = basADOdotNet.SqlCeResultSet("請求額計").ToString
@@ -681,6 +684,7 @@ Public Class frmMain
             intRet = 0
             GroupBox2.Text = "対象 " & intMany.ToString & "件"
         Catch ex As Exception
+            If basADOdotNet.SqlCeResultSet IsNot Nothing Then basADOdotNet.SqlCeResultSet.Close()
             dgvData.Visible = True
             Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -892,7 +896,8 @@ Public Class frmMain
         If strHikiotoshi.Length = 0 Then
 
         Else
-            txtFurikaeDay.Value = Date.Parse(Date.Today.ToString("yyyy/MM/") & strHikiotoshi)
+            ' A day past the month's end (31 in a 30-day month) is its last day.
+            txtFurikaeDay.Value = Date.Parse(Date.Today.ToString("yyyy/MM/") & Math.Min(CInt(strHikiotoshi), Date.DaysInMonth(Date.Today.Year, Date.Today.Month)))
         End If
     End Function
 End Class

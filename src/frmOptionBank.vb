@@ -16,7 +16,9 @@ Public Class frmOptionBank
 
     ''' <summary>
     ''' Replaces the whole table: every stored record is deleted, then each grid row with a
-    ''' consignor code is inserted again. Account information is reloaded afterwards.
+    ''' consignor code is inserted again. Account information is reloaded afterwards. When a statement
+    ''' fails, the rest are not run, an error is shown and the form stays open with its grid, so the
+    ''' save can be repeated.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim intRetCD As Integer
@@ -29,6 +31,8 @@ Public Class frmOptionBank
         ' Stored records are deleted only when the grid has at least one row. Otherwise the table
         ' is left as it is and only the account information is reloaded.
         If dgvData.Rows.Count > 0 Then
+            ' No cancel, close or second save while the statements run.
+            Me.Enabled = False
 
             ' UPD 2010/07/13 委託者情報に合わせる
             strSQL1 = "DELETE FROM 委託者情報"
@@ -128,8 +132,9 @@ Public Class frmOptionBank
                 End With
 
                 ' Rows without a consignor code are skipped, including the blank new-entry row.
-                ' Because the table was already emptied, such rows are not stored.
-                If strTemp(1) <> "NULL" Then
+                ' Because the table was already emptied, such rows are not stored. After a failed
+                ' statement no further row is inserted.
+                If strTemp(1) <> "NULL" AndAlso intRetCD = 0 Then
                     strSQL2 = " VALUES (" & strTemp(1) & "," & strTemp(2) _
                              & "," & strTemp(3) & "," & strTemp(4) _
                              & "," & strTemp(5) & "," & strTemp(6) _
@@ -137,17 +142,30 @@ Public Class frmOptionBank
                              & "," & strTemp(9) & "," & strTemp(10) & "," & strTemp(11) _
                              & "," & strTemp(12) & ")"
 
-                    intRetCD = Execute_Query(strSQL1 & strSQL2, 0)
+                    If intDBType = 1 Then
+                        intRetCD = Execute_Query(strSQL1 & strSQL2, 0)
+                    Else
+                        intRetCD = Execute_Query_Compact2(strSQL1 & strSQL2, 0)
+                    End If
                 End If
 
                 ' Lets pending window messages run between inserts so the form keeps repainting
                 ' during long saves.
                 System.Windows.Forms.Application.DoEvents()
             Next iCnt
+            Me.Enabled = True
+            If intRetCD <> 0 Then
+                MessageBox.Show("保存できませんでした。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
         End If
 
         ' 銀行情報読込
-        intRetCD = Get_UserKozaInfo()
+        If intDBType = 1 Then
+            intRetCD = Get_UserKozaInfo()
+        Else
+            intRetCD = Get_UserKozaInfo_Compact()
+        End If
 
         ' Closing raises FormClosing, which closes the database, so no query may follow this line.
         Me.Close()
@@ -226,6 +244,7 @@ Public Class frmOptionBank
         Dim iFuriteKingaku As Integer
         Dim iSousaCode As Integer
         Dim iCheckCode As Integer
+        Dim objRdr As Object = Nothing
 
         iBufferCount = 0
         iRecCount = 0
@@ -252,11 +271,17 @@ Public Class frmOptionBank
         Try
             Cursor.Current = Cursors.WaitCursor
 
-            intRetCD = Execute_Query(strSQL, 1)
+            ' The rows are read through the reader of the same path as the save.
+            If intDBType = 1 Then
+                intRetCD = Execute_Query(strSQL, 1)
+                objRdr = sqlDataRdr
+            Else
+                intRetCD = Execute_Query_Compact2(strSQL, 1)
+                objRdr = SqlCeResultSet
+            End If
 
-            ' The rows are read through sqlDataRdr after the query has run.
-            If Not sqlDataRdr Is Nothing Then
-                If sqlDataRdr.HasRows Then
+            If Not objRdr Is Nothing Then
+                If objRdr.HasRows Then
                     ' Starts at -1 so the first increment gives index 0, matching the row just
                     ' added.
                     iBufferCount = -1    ' カウンタクリア
@@ -265,32 +290,32 @@ Public Class frmOptionBank
                     With dgvData
                         ' Hidden while filling so the grid is not repainted for each row.
                         .Visible = False
-                        Do While sqlDataRdr.Read() = True
+                        Do While objRdr.Read() = True
                             iBufferCount = iBufferCount + 1
                             .Rows.Add()
 
                             ' A NULL column becomes an empty string, which saving writes back as
                             ' NULL. Trimming means values return to the table without surrounding
                             ' spaces.
-                            .Rows(iBufferCount).Cells(0).Value = sqlDataRdr("委託者コード").ToString.Trim
-                            .Rows(iBufferCount).Cells(1).Value = sqlDataRdr("委託者名").ToString.Trim
-                            .Rows(iBufferCount).Cells(2).Value = sqlDataRdr("取引銀行番号").ToString.Trim
-                            .Rows(iBufferCount).Cells(3).Value = sqlDataRdr("取引銀行名").ToString.Trim
-                            .Rows(iBufferCount).Cells(4).Value = sqlDataRdr("取引支店番号").ToString.Trim
-                            .Rows(iBufferCount).Cells(5).Value = sqlDataRdr("取引支店名").ToString.Trim
-                            .Rows(iBufferCount).Cells(6).Value = sqlDataRdr("預金種別").ToString.Trim
-                            .Rows(iBufferCount).Cells(7).Value = sqlDataRdr("預金番号").ToString.Trim
-                            .Rows(iBufferCount).Cells(8).Value = sqlDataRdr("ファイル名").ToString.Trim
-                            .Rows(iBufferCount).Cells(9).Value = sqlDataRdr("データセット名").ToString.Trim
-                            .Rows(iBufferCount).Cells(10).Value = sqlDataRdr("種別コード").ToString.Trim
-                            .Rows(iBufferCount).Cells(11).Value = sqlDataRdr("仮保存場所").ToString.Trim
+                            .Rows(iBufferCount).Cells(0).Value = objRdr("委託者コード").ToString.Trim
+                            .Rows(iBufferCount).Cells(1).Value = objRdr("委託者名").ToString.Trim
+                            .Rows(iBufferCount).Cells(2).Value = objRdr("取引銀行番号").ToString.Trim
+                            .Rows(iBufferCount).Cells(3).Value = objRdr("取引銀行名").ToString.Trim
+                            .Rows(iBufferCount).Cells(4).Value = objRdr("取引支店番号").ToString.Trim
+                            .Rows(iBufferCount).Cells(5).Value = objRdr("取引支店名").ToString.Trim
+                            .Rows(iBufferCount).Cells(6).Value = objRdr("預金種別").ToString.Trim
+                            .Rows(iBufferCount).Cells(7).Value = objRdr("預金番号").ToString.Trim
+                            .Rows(iBufferCount).Cells(8).Value = objRdr("ファイル名").ToString.Trim
+                            .Rows(iBufferCount).Cells(9).Value = objRdr("データセット名").ToString.Trim
+                            .Rows(iBufferCount).Cells(10).Value = objRdr("種別コード").ToString.Trim
+                            .Rows(iBufferCount).Cells(11).Value = objRdr("仮保存場所").ToString.Trim
 
                         Loop
                         .Visible = True
                     End With
-                    sqlDataRdr.Close()
 
                 End If
+                objRdr.Close()
             End If
 
             intRetCD = 0

@@ -182,6 +182,12 @@ Public Class frmOptionBank2
                     Else
                         intRtn = Execute_Query_Compact2(strSQL & strSQL2, 0)
                     End If
+                    ' A failed insert keeps the dialog open with its entries, so the save can be
+                    ' repeated; the consignor globals still hold the record read before.
+                    If intRtn <> 0 Then
+                        MessageBox.Show("保存できませんでした。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
                 End If
 
                 ' This reload runs before Close because FormClosing closes the connection opened

@@ -177,6 +177,8 @@ Public Class frmPatientGet_Houkan
 
         i = 0
         Cursor.Current = Cursors.WaitCursor
+        ' No kana button or second search while the rows are read.
+        Me.Enabled = False
         Try
             With dgvData
                 .Visible = False
@@ -189,8 +191,8 @@ Public Class frmPatientGet_Houkan
             End With
 
             rc = Execute_Query_OleDB(strWSQL, 1)
-            If OledbDataRdr Is Nothing Then Exit Function
-            If OledbDataRdr.HasRows = False Then Exit Function
+            If OledbDataRdr Is Nothing Then Return -1
+            If OledbDataRdr.HasRows = False Then Return -1
 
             ' Starts at -1 so that n is the index of the row just added by Rows.Add.
             n = -1
@@ -211,9 +213,9 @@ Public Class frmPatientGet_Houkan
                     Else
                         .Rows(n).Cells(3).Value = "女"
                     End If
-                    ' CDate throws if pat_birthday is null or not a date. The Catch then shows the
-                    ' message, and only the rows added so far stay in the grid.
-                    .Rows(n).Cells(4).Value = Convert_Date_Wareki(CDate(OledbDataRdr("pat_birthday")), 3)
+                    ' A null pat_birthday leaves the cell empty. CDate throws if it is not a date; the
+                    ' Catch then shows the message, and only the rows added so far stay in the grid.
+                    If Not IsDBNull(OledbDataRdr("pat_birthday")) Then .Rows(n).Cells(4).Value = Convert_Date_Wareki(CDate(OledbDataRdr("pat_birthday")), 3)
 
                     nRead = nRead + 1
                     Application.DoEvents()
@@ -223,10 +225,14 @@ Public Class frmPatientGet_Houkan
             OledbDataRdr.Close()
             rc = 0
         Catch ex As Exception
+            rc = -1
             dgvData.Visible = True
             Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            Me.Enabled = True
         End Try
+        Return rc
     End Function
 
     Private Sub kanaButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -63,6 +63,7 @@ Public Class frmPatientInfo
 
             If wrtn = 0 Then
                 MessageBox.Show("データを削除しました。", "正常終了", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                wrtn = Get_Data_Kouza(strNowkanjyaID)
             Else
                 MessageBox.Show("削除できませんでした。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
@@ -341,6 +342,7 @@ Public Class frmPatientInfo
             wrtn = basADOdotNet.Execute_Query_Compact(wSql, 0)
 
             If wrtn = 0 Then
+                txtUpdate.Text = "1"
                 MessageBox.Show("データを保存しました。", "正常終了", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Else
                 MessageBox.Show("保存できませんでした。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -587,6 +589,8 @@ Public Class frmPatientInfo
         rtn = -1
 
         Cursor.Current = Cursors.WaitCursor
+        ' No kana button or second search while the rows are read.
+        Me.Enabled = False
 
         Try
             '前のデータ
@@ -620,7 +624,7 @@ Public Class frmPatientInfo
                             .Rows(ii).Cells(3).Value = "女"
                         End If
 
-                        .Rows(ii).Cells(4).Value = basNetKyoutuu.Convert_Date_Wareki(CDate(basADOdotNet.OledbDataRdr("pat_birthday")), 3)
+                        If Not IsDBNull(basADOdotNet.OledbDataRdr("pat_birthday")) Then .Rows(ii).Cells(4).Value = basNetKyoutuu.Convert_Date_Wareki(CDate(basADOdotNet.OledbDataRdr("pat_birthday")), 3)
                         .Rows(ii).Cells(5).Value = basADOdotNet.OledbDataRdr("pat_tel").ToString
                         .Rows(ii).Cells(6).Value = basADOdotNet.OledbDataRdr("pat_cd").ToString
                         jj = jj + 1
@@ -639,6 +643,7 @@ Public Class frmPatientInfo
             Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
+        Me.Enabled = True
 
     End Function
 
@@ -694,7 +699,7 @@ Public Class frmPatientInfo
                     If Not IsDBNull(basADOdotNet.SqlCeResultSet("開始日")) Then
                         Me.txtStartDay.Value = basADOdotNet.SqlCeResultSet("開始日")
                     Else
-                        Me.txtStartDay.Value = Nothing
+                        Me.txtStartDay.Value = Date.Today
                     End If
                     Me.txtUpdate.Text = "1"
 

@@ -76,7 +76,7 @@ Public Class frmSeikyuSearch
 
         i = Put_Houkan()
 
-        ' Both 0 rows added and -1 (an exception) show the same failure message.
+        ' 0 rows added shows the failure message.
         If i > 0 Then
             MessageBox.Show(i.ToString & "件のデータを追加しました。", "訪看鳥データ作成", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -161,7 +161,7 @@ Public Class frmSeikyuSearch
 
     ''' <summary>
     ''' Adds one bill line per grid row to t_bill_for_pat in the billing database. Returns the
-    ''' number of rows inserted, or -1 if an exception stops the loop.
+    ''' number of rows inserted, also when an exception stops the loop.
     ''' </summary>
     Private Function Put_Houkan() As Integer
 
@@ -210,9 +210,9 @@ Public Class frmSeikyuSearch
                     ' The pat_id value is the part before the first "-" in column 13. Text with no
                     ' "-" is used whole.
                     arr = str_kouza_data.Split("-"c)
-                    ' A row is skipped if the bill date or either number does not parse. Skipped
-                    ' rows are not counted.
-                    If arr.Length > 0 AndAlso bHokan2Date _
+                    ' A row is skipped if the bill date or either number does not parse, or if its
+                    ' result is 0 (collected). Skipped rows are not counted.
+                    If arr.Length > 0 AndAlso bHokan2Date AndAlso .Rows(iLoop).Cells(12).Value.ToString <> "0" _
                         AndAlso Decimal.TryParse(arr(0).Trim, dPatId) _
                         AndAlso Decimal.TryParse(str_pat_id.Trim, dAmount) Then
                         ' The invariant culture keeps the decimal point and the #date# literal
@@ -231,7 +231,7 @@ Public Class frmSeikyuSearch
 
             Put_Houkan = iCount
         Catch ex As Exception
-            Put_Houkan = -1
+            Put_Houkan = iCount
         End Try
 
         strConnectionStringAccess2007 = strBackupSTR

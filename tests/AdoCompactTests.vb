@@ -78,7 +78,7 @@ Public Class AdoCompactTests
         Dim strInsert = "INSERT INTO 請求履歴 (顧客番号,銀行番号,支店番号,預金種目,口座番号,預金者名,請求月,引落日,請求額,加算額,結果) VALUES ('1','0001','001','1','1234567','ﾔﾏﾀﾞ ﾀﾛｳ',"
         Assert.Equal(0, basADOdotNet.DB_Open_Compact())
         Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2017/12/01','2017/12/27',5000,300,'1')", 0))
-        Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2017/11/01 0:00:00','2017/11/27',4000,300,'1')", 0))
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2017/11/01 0:00:00','2017/11/27',4000,300,'0')", 0))
         Assert.Equal(0, basADOdotNet.Execute_Query_Compact(strInsert & "'2018/01/01','2018/01/27',3000,300,'1')", 0))
         Assert.Equal(0, basADOdotNet.Execute_Query_Compact("INSERT INTO 利用者口座 (利用者ID,預金者名,利用者名,開始日) VALUES (7,'ﾔﾏﾀﾞ ﾀﾛｳ','山田太郎','2017/04/01')", 0))
 
@@ -92,7 +92,22 @@ Public Class AdoCompactTests
             Assert.Equal("2017/12", frm.dgvData.Rows(1).Cells(0).Value)
             Assert.Equal("5300", frm.dgvData.Rows(1).Cells(11).Value)
             Assert.Equal("7-山田太郎", frm.dgvData.Rows(1).Cells(13).Value)
+
+            ' 訪看鳥追加 writes the failed debit into the billing file, not the collected one (結果 0) also listed.
+            Dim strHkn As String = Path.Combine(strDir, "data.hkn")
+            File.WriteAllBytes(strHkn, New Byte() {})
+            basADOdotNet.strConnectionStringAccess2007 = basADOdotNet.Create_Connection_Access2007(strHkn, "")
+            basADOdotNet.Execute_Query_OleDB(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hkn_schema.sql")), 0)
+            basHoukan2Bank.strHoukanDBFileName = strHkn
+            basHoukan2Bank.strHokan2Date = "2017/12/01"
+            basHoukan2Bank.strHokan2Name = "未収金"
+            basHoukan2Bank.strHokan2Provider = "2222222222"
+            Assert.Equal(1, GetType(frmSeikyuSearch).GetMethod("Put_Houkan", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))
         End Using
+        basADOdotNet.Execute_Query_OleDB("SELECT pat_id,amount FROM t_bill_for_pat", 1)
+        Assert.True(basADOdotNet.OledbDataRdr.Read())
+        Assert.Equal("7:5300", basADOdotNet.OledbDataRdr("pat_id").ToString & ":" & basADOdotNet.OledbDataRdr("amount").ToString)
+        Assert.False(basADOdotNet.OledbDataRdr.Read())
     End Sub
 
     <Fact>

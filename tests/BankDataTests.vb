@@ -71,6 +71,19 @@ Public Class BankDataTests
                 Assert.Equal("", frm.dgvData.Rows(1).Cells(8).Value)
             End Using
         Next
+
+        ' A file without a header record is refused with a message; the screen keeps the file read before.
+        Dim strNoHead As String = Path.Combine(strDir, "nohead.txt")
+        File.WriteAllBytes(strNoHead, File.ReadAllBytes(strOneLine).Skip(120).ToArray)
+        Using objAnswer As New MessageBoxAnswer, frm As New frmBankResult
+            frm.Show()
+            frm.txtFileName.Text = strOneLine
+            frm.cmdGet.PerformClick()
+            frm.txtFileName.Text = strNoHead
+            frm.cmdGet.PerformClick()
+            Assert.Equal({"エラー発生"}, objAnswer.Captions)
+            Assert.Equal({"1234567890", "1227"}, {frm.lbItakuCode.Text, frm.lbHikiotoshiDay.Text})
+        End Using
     End Sub
 
     <Fact>
@@ -123,6 +136,17 @@ Public Class BankDataTests
                       basBankData.strUserBankName, basBankData.strUserBankShitenCode, basBankData.strUserBankShitenName,
                       basBankData.strUserBankKozaSyubetu, basBankData.strUserBankKozaNumber, basBankData.strUserBankFileName,
                       basBankData.strUserBankDataSet, basBankData.strUserBankSyubetuCodde, basBankData.strUserBankSaveForder})
+
+        ' An insert the table refuses keeps the dialog open with an error; the consignor read before stays loaded.
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact("CREATE TRIGGER failins BEFORE INSERT ON 委託者情報 BEGIN SELECT RAISE(ABORT,'test'); END", 0))
+        Using objAnswer As New MessageBoxAnswer, frm As New frmOptionBank2
+            frm.Show()
+            frm.txtUserBankKozaNumber.Text = "1111111"
+            frm.cmdSave.PerformClick()
+            Assert.Equal({"エラー"}, objAnswer.Captions)
+            Assert.True(frm.Visible)
+        End Using
+        Assert.Equal("7654321", basBankData.strUserBankKozaNumber)
     End Sub
 
     <Fact>
@@ -136,6 +160,13 @@ Public Class BankDataTests
             Assert.Equal(2, frm.dgvData.Rows.Count)
             Assert.Equal({"0009", "三井住友銀行", "123", "新宿", "ﾐﾂｲｽﾐﾄﾓ", "ｼﾝｼﾞﾕｸ", "0009123"},
                          frm.dgvData.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray)
+
+            ' 確定 into a table that refuses the rows ends in the error, not in success.
+            Assert.Equal(0, basADOdotNet.Execute_Query_Compact("CREATE TRIGGER failins BEFORE INSERT ON 銀行マスタ BEGIN SELECT RAISE(ABORT,'test'); END", 0))
+            Using objAnswer As New MessageBoxAnswer
+                frm.cmdOK.PerformClick()
+                Assert.Equal({"作成確認", "銀行マスタが作成できません"}, objAnswer.Captions)
+            End Using
         End Using
     End Sub
 

@@ -20,8 +20,10 @@ Public Class MainWindowTests
         For Each s In {"INSERT INTO m_insd (pat_id,pat_cd,pat_nm,pat_knm,pat_sex,pat_birthday) VALUES (1,'A01','山田太郎','やまだたろう','1',#1950/04/01#)",
                        "INSERT INTO m_insd (pat_id,pat_cd,pat_nm,pat_knm,pat_sex,pat_birthday) VALUES (2,'A02','佐藤花子','さとうはなこ','2',#1989/01/08#)",
                        "INSERT INTO m_insd (pat_id,pat_cd,pat_nm,pat_knm,pat_sex,pat_birthday) VALUES (3,'A03','鈴木一郎','すずきいちろう','1',#1930/05/05#)",
+                       "INSERT INTO m_insd (pat_id,pat_cd,pat_nm,pat_knm,pat_sex,pat_birthday) VALUES (4,'A04','田中次郎','たなかじろう','1',NULL)",
                        "INSERT INTO npb_sum (pat_id,ym,pat_share,plan_pts,wi_lm_pts,ins_unit_price) VALUES (1,#2017/12/01#,1200,100,100,10)",
                        "INSERT INTO npb_sum (pat_id,ym,pat_share,plan_pts,wi_lm_pts,ins_unit_price) VALUES (3,#2017/12/01#,0,100,100,10)",
+                       "INSERT INTO npb_sum (pat_id,ym,pat_share,plan_pts,wi_lm_pts,ins_unit_price) VALUES (4,#2017/12/01#,0,100,100,10)",
                        "INSERT INTO t_bill_for_pat (pat_id,ym,line_no,amount) VALUES (1,#2017/12/01#,1,300)",
                        "INSERT INTO t_med_bill_header (pat_id,ym,kingakukei) VALUES (2,#2017/12/01#,2000)"}
             basADOdotNet.Execute_Query_OleDB(s, 0)
@@ -61,10 +63,11 @@ Public Class MainWindowTests
         frm.chkZero.Checked = True
         Call_Private("cmdSearch_Click", Nothing, EventArgs.Empty)
 
-        Assert.Equal("佐藤花子,鈴木一郎,山田太郎", Cells(frm.dgvData, 1))
-        Assert.Equal("2000,0,1500", Cells(frm.dgvData, 6))
-        Assert.Equal("H01.01.08,S05.05.05,S25.04.01", Cells(frm.dgvData, 4))
-        Assert.Equal("登録あり,,登録あり", Cells(frm.dgvData, 8))
+        ' 田中次郎 has no birth date in the billing file.
+        Assert.Equal("佐藤花子,鈴木一郎,田中次郎,山田太郎", Cells(frm.dgvData, 1))
+        Assert.Equal("2000,0,0,1500", Cells(frm.dgvData, 6))
+        Assert.Equal("H01.01.08,S05.05.05,,S25.04.01", Cells(frm.dgvData, 4))
+        Assert.Equal("登録あり,,,登録あり", Cells(frm.dgvData, 8))
     End Sub
 
     <Fact>
@@ -93,6 +96,29 @@ Public Class MainWindowTests
         Assert.Equal("4", History_Count())
         Assert.Equal(0, Call_Private("Put_Seikyu_History", CInt(DialogResult.No)))
         Assert.Equal("2", History_Count())
+
+        ' A history row that can't be added, or a month that can't be removed, is reported as a failure.
+        basADOdotNet.Execute_Query_Compact("CREATE TRIGGER failins BEFORE INSERT ON 請求履歴 BEGIN SELECT RAISE(ABORT,'test'); END", 0)
+        Assert.Equal(-1, Call_Private("Put_Seikyu_History", CInt(DialogResult.Yes)))
+        basADOdotNet.Execute_Query_Compact("DROP TRIGGER failins; CREATE TRIGGER faildel BEFORE DELETE ON 請求履歴 BEGIN SELECT RAISE(ABORT,'test'); END", 0)
+        Using objAnswer As New MessageBoxAnswer
+            Assert.Equal(-1, Call_Private("Put_Seikyu_History", CInt(DialogResult.No)))
+            Assert.Equal({"エラー発生"}, objAnswer.Captions)
+        End Using
+        Assert.Equal("2", History_Count())
+    End Sub
+
+    <Fact>
+    Public Sub DebitDayPastTheMonthsEndIsItsLastDay()
+        ' As 31 in a 30-day month: one day past the end of this month.
+        Dim intDays As Integer = Date.DaysInMonth(Date.Today.Year, Date.Today.Month)
+        basHoukan2Bank.strHikiotoshi = (intDays + 1).ToString
+        Try
+            Call_Private("Set_Hikiotoshiday")
+            Assert.Equal(New Date(Date.Today.Year, Date.Today.Month, intDays), frm.txtFurikaeDay.Value.Date)
+        Finally
+            basHoukan2Bank.strHikiotoshi = ""
+        End Try
     End Sub
 
     Private Function History_Count() As String

@@ -30,4 +30,68 @@ Public Class PatientInfoTests
         End Using
     End Sub
 
+    Private Shared Sub Run(ByVal frm As frmPatientInfo, ByVal strName As String, ParamArray objArgs() As Object)
+        GetType(frmPatientInfo).GetMethod(strName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, objArgs)
+    End Sub
+
+    <Fact>
+    Public Sub Job8_SaveAddsThenUpdates_AnAccountWithoutStartDateUpdates_DeleteEmptiesTheForm()
+        basHoukan2Bank.intKasanKingaku = 0
+        basHoukan2Bank.intKokyakuNumber = 1
+        basHoukan2Bank.strNowkanjyaID = "2"
+        basHoukan2Bank.strNowkanjyaCode = "A02"
+        basHoukan2Bank.strNowKanjyaName = "佐藤花子"
+        basHoukan2Bank.strNowKanjyaKana = "さとうはなこ"
+        Dim Account_Number = Function() As String
+                                 basADOdotNet.Execute_Query_Compact2("SELECT group_concat(口座番号) AS s FROM 利用者口座", 1)
+                                 basADOdotNet.SqlCeResultSet.Read()
+                                 Return basADOdotNet.SqlCeResultSet("s").ToString
+                             End Function
+
+        Using objAnswer As New MessageBoxAnswer, frm As New frmPatientInfo
+            Run(frm, "Get_Data_Kouza", "2")
+            frm.txtHikiotoshiDay.Text = "27"
+            frm.txtBankCode.Text = "0001"
+            frm.txtShitenCode.Text = "100"
+            frm.lbBank.Text = "みずほ銀行 東京営業部"
+            frm.cmbKoza.Text = "普通"
+            frm.txtKozaNumber.Text = "1234567"
+            frm.txtKozaName.Text = "ｻﾄｳﾊﾅｺ"
+            Run(frm, "cmdSave_Click", frm, EventArgs.Empty)
+            frm.txtKozaNumber.Text = "7654321"
+            Run(frm, "cmdSave_Click", frm, EventArgs.Empty)
+            Assert.Equal({"正常終了", "正常終了"}, objAnswer.Captions)
+            Assert.Equal("7654321", Account_Number())
+
+            basADOdotNet.Execute_Query_Compact("UPDATE 利用者口座 SET 開始日=NULL", 0)
+            Run(frm, "Get_Data_Kouza", "2")
+            Assert.Equal("1", frm.txtUpdate.Text)
+
+            Run(frm, "cmdDelete_Click", frm, EventArgs.Empty)
+            Assert.Equal({"", "0"}, {frm.txtBankCode.Text, frm.txtUpdate.Text})
+            Assert.Equal("", Account_Number())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job8_AccountFileLookupHandsBackTheRow_AndLetsGoOfTheFile()
+        Dim strCsv As String = Path.Combine(basNetKyoutuu.Get_AppPath2(), "pat_bank.csv")
+        File.WriteAllText(strCsv, "ﾔﾏﾀﾞ ﾀﾛｳ,山田太郎,0009,三井住友銀行,123,新宿,1,7654321,ﾔﾏﾀﾞ ﾀﾛｳ,00000000000000000001,100" & vbCrLf,
+                          Text.Encoding.GetEncoding("Shift_JIS"))
+        Try
+            basHoukan2Bank.strSearchKanjaKana = "ﾔﾏﾀﾞ ﾀﾛｳ"
+            Using frm As New frmKozaSansyo
+                frm.Show()
+                frm.cmdOK.PerformClick()
+            End Using
+            Assert.Equal({"0009", "123", "7654321", "100"}, {basHoukan2Bank.strSearchKanjaBankCode, basHoukan2Bank.strSearchKanjaBankCode2,
+                                                          basHoukan2Bank.strSearchKanjaBankNumber, basHoukan2Bank.strSearchKanjaKasan})
+            ' Read and closed: the file can be opened by another program for writing alone.
+            Using New FileStream(strCsv, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            End Using
+        Finally
+            File.Delete(strCsv)
+        End Try
+    End Sub
+
 End Class
