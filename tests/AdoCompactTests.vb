@@ -17,6 +17,12 @@ Public MustInherit Class AdoTestBase
         basADOdotNet.DB_Close_Compact()
     End Sub
 
+    ''' <summary>The own DB refuses every strWhat (INSERT or DELETE) on strTable from now on, as a failing database would.</summary>
+    Protected Shared Sub Refuse(ByVal strWhat As String, ByVal strTable As String)
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact("DROP TRIGGER IF EXISTS refuse; CREATE TRIGGER refuse BEFORE " & strWhat & " ON " & strTable &
+                                                           " BEGIN SELECT RAISE(ABORT,'refused'); END", 0))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         basADOdotNet.DB_Close_OLEDB()
         basADOdotNet.DB_Close_Compact()

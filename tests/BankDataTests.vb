@@ -138,7 +138,7 @@ Public Class BankDataTests
                       basBankData.strUserBankDataSet, basBankData.strUserBankSyubetuCodde, basBankData.strUserBankSaveForder})
 
         ' An insert the table refuses keeps the dialog open with an error; the consignor read before stays loaded.
-        Assert.Equal(0, basADOdotNet.Execute_Query_Compact("CREATE TRIGGER failins BEFORE INSERT ON 委託者情報 BEGIN SELECT RAISE(ABORT,'test'); END", 0))
+        Refuse("INSERT", "委託者情報")
         Using objAnswer As New MessageBoxAnswer, frm As New frmOptionBank2
             frm.Show()
             frm.txtUserBankKozaNumber.Text = "1111111"
@@ -162,7 +162,7 @@ Public Class BankDataTests
                          frm.dgvData.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray)
 
             ' 確定 into a table that refuses the rows ends in the error, not in success.
-            Assert.Equal(0, basADOdotNet.Execute_Query_Compact("CREATE TRIGGER failins BEFORE INSERT ON 銀行マスタ BEGIN SELECT RAISE(ABORT,'test'); END", 0))
+            Refuse("INSERT", "銀行マスタ")
             Using objAnswer As New MessageBoxAnswer
                 frm.cmdOK.PerformClick()
                 Assert.Equal({"作成確認", "銀行マスタが作成できません"}, objAnswer.Captions)

@@ -98,9 +98,9 @@ Public Class MainWindowTests
         Assert.Equal("2", History_Count())
 
         ' A history row that can't be added, or a month that can't be removed, is reported as a failure.
-        basADOdotNet.Execute_Query_Compact("CREATE TRIGGER failins BEFORE INSERT ON 請求履歴 BEGIN SELECT RAISE(ABORT,'test'); END", 0)
+        Refuse("INSERT", "請求履歴")
         Assert.Equal(-1, Call_Private("Put_Seikyu_History", CInt(DialogResult.Yes)))
-        basADOdotNet.Execute_Query_Compact("DROP TRIGGER failins; CREATE TRIGGER faildel BEFORE DELETE ON 請求履歴 BEGIN SELECT RAISE(ABORT,'test'); END", 0)
+        Refuse("DELETE", "請求履歴")
         Using objAnswer As New MessageBoxAnswer
             Assert.Equal(-1, Call_Private("Put_Seikyu_History", CInt(DialogResult.No)))
             Assert.Equal({"エラー発生"}, objAnswer.Captions)
