@@ -48,7 +48,7 @@ Public Class AdoAccessTests
     <InlineData("2017/11/01", 0, "1:500")>
     <InlineData("2017/11/01", 1, "1:500,2:0")>
     <InlineData("2018/01/01", 1, "")>
-    Public Sub Job9_MonthsChargesFromTheFourSources(ByVal strMonth As String, ByVal intZero As Integer, ByVal strRows As String)
+    Public Sub MonthsChargesFromTheFourSources(ByVal strMonth As String, ByVal intZero As Integer, ByVal strRows As String)
         Assert.Equal(0, basADOdotNet.DB_Open_Compact())
         basADOdotNet.Execute_Query_Compact("INSERT INTO 作業用請求データ (利用者ID,請求額,マシン名) VALUES (9,1,'TESTPC')", 0)
 
@@ -60,7 +60,7 @@ Public Class AdoAccessTests
     End Sub
 
     <Fact>
-    Public Sub Job9_WorkRowsKeepPatientAndMonthAsDates()
+    Public Sub WorkRowsKeepPatientAndMonthAsDates()
         basHoukan2Bank.Create_seikyuData("2017/12/01", 0)
         basADOdotNet.Execute_Query_Compact2("SELECT * FROM 作業用請求データ WHERE 利用者ID=1 AND 請求月='2017/12/01'", 1)
         Assert.True(basADOdotNet.SqlCeResultSet.Read)
@@ -93,7 +93,7 @@ Public Class AdoAccessTests
     End Sub
 
     <Fact>
-    Public Sub Job7_PatientsByBirthDateTextAndNamePrefix()
+    Public Sub PatientsByBirthDateTextAndNamePrefix()
         Using frm As New frmPatientGet_Houkan
             frm.Show()
             frm.chkYuko.Checked = True

@@ -36,7 +36,7 @@ Public Class AdoCompactTests
     Inherits AdoTestBase
 
     <Fact>
-    Public Sub Job2_SavedDatabaseIsFoundAtTheNextStart()
+    Public Sub SavedDatabaseIsFoundAtTheNextStart()
         Dim strSdf2 = Path.Combine(strDir, "second.sdf")
         File.Copy(strSdf, strSdf2)
         basADOdotNet.Get_Sys_Compact()
@@ -129,7 +129,7 @@ Public Class AdoCompactTests
     End Sub
 
     <Fact>
-    Public Sub Job3_OptionsSavedAreReadAtTheNextStart()
+    Public Sub OptionsSavedAreReadAtTheNextStart()
         Dim strHkn As String = Path.Combine(strDir, "data.hkn")
         Using frm As New frmOption
             frm.Show()

@@ -33,7 +33,7 @@ Public Class BankDataTests
     End Function
 
     <Fact>
-    Public Sub Job11_RequestFile_HeaderDataTrailerEnd()
+    Public Sub RequestFile_HeaderDataTrailerEnd()
         Dim strLines() As String = File.ReadAllText(Make_RequestFile(), sjis).Split({vbCrLf}, StringSplitOptions.None)
 
         Assert.Equal(7, strLines.Length)
@@ -52,7 +52,7 @@ Public Class BankDataTests
     End Sub
 
     <Fact>
-    Public Sub Job14_ResultFile_ReadsBackWithAndWithoutLineBreaks()
+    Public Sub ResultFile_ReadsBackWithAndWithoutLineBreaks()
         Dim strFile As String = Make_RequestFile()
         Dim strOneLine As String = Path.Combine(strDir, "oneline.txt")
         File.WriteAllBytes(strOneLine, File.ReadAllBytes(strFile).Where(Function(b) b <> 13 AndAlso b <> 10).ToArray)
@@ -109,7 +109,7 @@ Public Class BankDataTests
     End Sub
 
     <Fact>
-    Public Sub Job4_ConsignorSavedByfrmOptionBank2_LoadsIntoGlobals()
+    Public Sub ConsignorSavedByfrmOptionBank2_LoadsIntoGlobals()
         Using frm As New frmOptionBank2
             frm.Show()
             frm.txtUserBankItakuNumber.Text = "1234567890"
@@ -150,7 +150,7 @@ Public Class BankDataTests
     End Sub
 
     <Fact>
-    Public Sub Job5_BankFileListedFieldByField()
+    Public Sub BankFileListedFieldByField()
         Dim strFile As String = Path.Combine(strDir, "bank.dat")
         File.WriteAllText(strFile, "0001100,0001,100,みずほ銀行,東京営業部,ﾐｽﾞﾎ,ﾄｳｷﾖｳ" & vbCrLf & "0009123,0009,123,三井住友銀行,新宿,ﾐﾂｲｽﾐﾄﾓ,ｼﾝｼﾞﾕｸ" & vbCrLf, sjis)
         Using frm As New frmBankMaster
@@ -171,7 +171,7 @@ Public Class BankDataTests
     End Sub
 
     <Fact>
-    Public Sub Job6_BankSearchByCodeOrNamePrefix_HiddenRowsOnlyWithAll()
+    Public Sub BankSearchByCodeOrNamePrefix_HiddenRowsOnlyWithAll()
         For Each s In {"('0001100','0001','100','みずほ銀行','ﾐｽﾞﾎ','東京営業部','ﾄｳｷﾖｳ',1)",
                        "('0001200','0001','200','みずほ銀行','ﾐｽﾞﾎ','大阪','ｵｵｻｶ',0)",
                        "('0009123','0009','123','三井住友銀行','ﾐﾂｲｽﾐﾄﾓ','新宿','ｼﾝｼﾞﾕｸ',1)"}

@@ -59,7 +59,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Job9_SearchListsTheMonthsChargesWithAccountMarks()
+    Public Sub SearchListsTheMonthsChargesWithAccountMarks()
         frm.chkZero.Checked = True
         Call_Private("cmdSearch_Click", Nothing, EventArgs.Empty)
 
@@ -71,7 +71,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Job10_TotalsByAccountAndByDebitDay()
+    Public Sub TotalsByAccountAndByDebitDay()
         Search_And_Total("")
         Assert.Equal("00000000000000000001,00000000000000000002", Cells(frm.dgvData2, 1))
         Assert.Equal("1600,2000", Cells(frm.dgvData2, 12))
@@ -83,7 +83,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Job11_RequestFileAndHistoryAddedOrReplaced()
+    Public Sub RequestFileAndHistoryAddedOrReplaced()
         Dim strFile As String = Path.Combine(strDir, "ZENGIN.TXT")
         Search_And_Total("")
         basBankData.strNowBankHikiotoshiDate = "2017/12/27"
@@ -128,7 +128,7 @@ Public Class MainWindowTests
     End Function
 
     <Fact>
-    Public Sub Job12_TotalsCsvWithHeaders()
+    Public Sub TotalsCsvWithHeaders()
         Dim strFile As String = Path.Combine(strDir, "list.csv")
         Search_And_Total("27")
 
@@ -140,7 +140,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Job16_BackupNamedByWeekdayOverwritesLastWeeks()
+    Public Sub BackupNamedByWeekdayOverwritesLastWeeks()
         Dim strBackup As String = Path.Combine(strDir, basNetKyoutuu.Get_Yobi_Alph(#12/15/2026#) & "-Houkan2Bank.sdf")
         File.WriteAllText(strBackup, "last week")
 

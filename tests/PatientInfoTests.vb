@@ -1,13 +1,13 @@
 Imports System.Reflection
 Imports Houkan2Bank
 
-' Job 8 through frmPatientInfo's own code, on a form that is never shown.
+' The patients' bank accounts through frmPatientInfo's own code, on a form that is never shown.
 <Collection("basADOdotNet")>
 Public Class PatientInfoTests
     Inherits AdoTestBase
 
     <Fact>
-    Public Sub Job8_PickedPatientsAccountFillsTheForm_ItsOwnFeeOrTheDefault()
+    Public Sub PickedPatientsAccountFillsTheForm_ItsOwnFeeOrTheDefault()
         basHoukan2Bank.intKasanKingaku = 100
         basHoukan2Bank.intKokyakuNumber = 1
         For Each s In {"(1,'00000000000000000001','0009','100','2','7654321','ﾔﾏﾀﾞﾀﾛｳ',150,'2017/12/01','27','三井住友銀行','東京中央')",
@@ -35,7 +35,7 @@ Public Class PatientInfoTests
     End Sub
 
     <Fact>
-    Public Sub Job8_SaveAddsThenUpdates_AnAccountWithoutStartDateUpdates_DeleteEmptiesTheForm()
+    Public Sub SaveAddsThenUpdates_AnAccountWithoutStartDateUpdates_DeleteEmptiesTheForm()
         basHoukan2Bank.intKasanKingaku = 0
         basHoukan2Bank.intKokyakuNumber = 1
         basHoukan2Bank.strNowkanjyaID = "2"
@@ -74,7 +74,7 @@ Public Class PatientInfoTests
     End Sub
 
     <Fact>
-    Public Sub Job8_AccountFileLookupHandsBackTheRow_AndLetsGoOfTheFile()
+    Public Sub AccountFileLookupHandsBackTheRow_AndLetsGoOfTheFile()
         Dim strCsv As String = Path.Combine(basNetKyoutuu.Get_AppPath2(), "pat_bank.csv")
         File.WriteAllText(strCsv, "ﾔﾏﾀﾞ ﾀﾛｳ,山田太郎,0009,三井住友銀行,123,新宿,1,7654321,ﾔﾏﾀﾞ ﾀﾛｳ,00000000000000000001,100" & vbCrLf,
                           Text.Encoding.GetEncoding("Shift_JIS"))

@@ -17,7 +17,7 @@ Public Class UserIchiranTests
     End Function
 
     <Fact>
-    Public Sub Job8_SearchListsAccountsByNameOrKanaPrefixAndDebitDay()
+    Public Sub SearchListsAccountsByNameOrKanaPrefixAndDebitDay()
         basADOdotNet.DB_Open_Compact()
         For Each strValues In {"1,'山田太郎','ﾔﾏﾀﾞ ﾀﾛｳ','5','2017/12/01'", "2,'山田花子','ﾔﾏﾀﾞ ﾊﾅｺ','27',NULL", "3,'佐藤次郎','ｻﾄｳ ｼﾞﾛｳ','27',NULL"}
             Assert.Equal(0, basADOdotNet.Execute_Query_Compact("INSERT INTO 利用者口座 (利用者ID,利用者名,利用者カナ,引落し日,開始日) VALUES (" & strValues & ")", 0))
