@@ -444,9 +444,9 @@ Public Class frmMain
         Dim strRemCol() As String
         Dim strCrlf As String = Environment.NewLine
         Dim intFirst As Integer = 1
-        Dim intWeight As Integer = 0
-        Dim intKihon As Integer = 0
-        Dim intGenmen As Integer = 0
+        Dim intSeikyuTotal As Integer = 0
+        Dim intKasanTotal As Integer = 0
+        Dim intHikiotoshiTotal As Integer = 0
         Dim blnResult As Boolean
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -494,11 +494,11 @@ Public Class frmMain
                                 Case 11, 12, 13
                                     .Pos(J - 1, intLine - 1 + intWLineStart).Value = Decimal.Parse(strRemCol(J - 1)).ToString("#,0")
                                     If J = 11 Then
-                                        intWeight = intWeight + Integer.Parse(strRemCol(J - 1))
+                                        intSeikyuTotal = intSeikyuTotal + Integer.Parse(strRemCol(J - 1))
                                     ElseIf J = 12 Then
-                                        intKihon = intKihon + Integer.Parse(strRemCol(J - 1))
+                                        intKasanTotal = intKasanTotal + Integer.Parse(strRemCol(J - 1))
                                     ElseIf J = 13 Then
-                                        intGenmen = intGenmen + Integer.Parse(strRemCol(J - 1))
+                                        intHikiotoshiTotal = intHikiotoshiTotal + Integer.Parse(strRemCol(J - 1))
                                     End If
                                 Case Else
                                     .Pos(J - 1, intLine - 1 + intWLineStart).Value = strRemCol(J - 1)
@@ -514,9 +514,9 @@ Public Class frmMain
                 End If
                 intLine = intLine + 1
                 .Pos(9, intLine - 1 + intWLineStart).Value = "合計"
-                .Pos(10, intLine - 1 + intWLineStart).Value = intWeight.ToString("#,0")
-                .Pos(11, intLine - 1 + intWLineStart).Value = intKihon.ToString("#,0")
-                .Pos(12, intLine - 1 + intWLineStart).Value = intGenmen.ToString("#,0")
+                .Pos(10, intLine - 1 + intWLineStart).Value = intSeikyuTotal.ToString("#,0")
+                .Pos(11, intLine - 1 + intWLineStart).Value = intKasanTotal.ToString("#,0")
+                .Pos(12, intLine - 1 + intWLineStart).Value = intHikiotoshiTotal.ToString("#,0")
 
                 .Page.Attr.Center = CType(1, VBReport.XlsReportCtrl.xlPageCenter)
                 .Page.End()
@@ -549,26 +549,26 @@ Public Class frmMain
         Dim intCount As Integer
         Dim strSQL As String = ""
         Dim strValues As String
-        Dim str1 As String = ""
-        Dim str2 As String = ""
-        Dim str3 As String = ""
-        Dim str4 As String = ""
-        Dim str5 As String = ""
-        Dim str6 As String = ""
-        Dim str7 As String = ""
-        Dim str8 As String = ""
-        Dim str9 As String = ""
-        Dim str10 As String = ""
-        Dim str11 As String = ""
-        Dim str12 As String = ""
-        Dim str13 As String = ""
+        Dim strKasan As String = ""
+        Dim strKokyaku As String = ""
+        Dim strBankCode As String = ""
+        Dim strShitenCode As String = ""
+        Dim strBankName As String = ""
+        Dim strShitenName As String = ""
+        Dim strSeikyuMonth As String = ""
+        Dim strSyumoku As String = ""
+        Dim strHikiotoshiDate As String = ""
+        Dim strSeikyu As String = ""
+        Dim strKozaNumber As String = ""
+        Dim strKozaName As String = ""
+        Dim strKekka As String = ""
         Dim intResult As Integer = 0
         Try
-            str7 = "'" & txtTaisyoMonth.Text & "/01'"
-            str13 = "'0'"
+            strSeikyuMonth = "'" & txtTaisyoMonth.Text & "/01'"
+            strKekka = "'0'"
 
-            If intWFlag = 7 Then
-                strSQL = "DELETE FROM 請求履歴 WHERE 請求月=" & str7
+            If intWFlag = Windows.Forms.DialogResult.No Then
+                strSQL = "DELETE FROM 請求履歴 WHERE 請求月=" & strSeikyuMonth
                 intRet = basADOdotNet.Execute_Query_Compact(strSQL, 0)
                 If intRet <> 0 Then
                     intResult = -1
@@ -583,18 +583,18 @@ Public Class frmMain
                 strSQL = "INSERT INTO 請求履歴 (顧客番号,銀行番号,支店番号,預金種目,口座番号,預金者名,請求月,引落日,請求額,加算額,銀行名,支店名,結果)"
 
                 For I = 0 To intCount
-                    str2 = "'" & Replace(CStr(.Rows(I).Cells(1).Value), "'", "''") & "'"
-                    str9 = "'" & Replace(CStr(.Rows(I).Cells(2).Value), "'", "''") & "'"
-                    str3 = "'" & Replace(CStr(.Rows(I).Cells(3).Value), "'", "''") & "'"
-                    str4 = "'" & Replace(CStr(.Rows(I).Cells(4).Value), "'", "''") & "'"
-                    str5 = "'" & Replace(CStr(.Rows(I).Cells(5).Value), "'", "''") & "'"
-                    str6 = "'" & Replace(CStr(.Rows(I).Cells(6).Value), "'", "''") & "'"
-                    str8 = "'" & Replace(CStr(.Rows(I).Cells(7).Value), "'", "''") & "'"
-                    str11 = "'" & Replace(CStr(.Rows(I).Cells(8).Value), "'", "''") & "'"
-                    str12 = "'" & Replace(CStr(.Rows(I).Cells(9).Value), "'", "''") & "'"
-                    str10 = CStr(.Rows(I).Cells(10).Value)
-                    str1 = CStr(.Rows(I).Cells(11).Value)
-                    strValues = " VALUES (" & str2 & "," & str3 & "," & str4 & "," & str8 & "," & str11 & "," & str12 & "," & str7 & "," & str9 & "," & str10 & "," & str1 & "," & str5 & "," & str6 & "," & str13 & ")"
+                    strKokyaku = "'" & Replace(CStr(.Rows(I).Cells(1).Value), "'", "''") & "'"
+                    strHikiotoshiDate = "'" & Replace(CStr(.Rows(I).Cells(2).Value), "'", "''") & "'"
+                    strBankCode = "'" & Replace(CStr(.Rows(I).Cells(3).Value), "'", "''") & "'"
+                    strShitenCode = "'" & Replace(CStr(.Rows(I).Cells(4).Value), "'", "''") & "'"
+                    strBankName = "'" & Replace(CStr(.Rows(I).Cells(5).Value), "'", "''") & "'"
+                    strShitenName = "'" & Replace(CStr(.Rows(I).Cells(6).Value), "'", "''") & "'"
+                    strSyumoku = "'" & Replace(CStr(.Rows(I).Cells(7).Value), "'", "''") & "'"
+                    strKozaNumber = "'" & Replace(CStr(.Rows(I).Cells(8).Value), "'", "''") & "'"
+                    strKozaName = "'" & Replace(CStr(.Rows(I).Cells(9).Value), "'", "''") & "'"
+                    strSeikyu = CStr(.Rows(I).Cells(10).Value)
+                    strKasan = CStr(.Rows(I).Cells(11).Value)
+                    strValues = " VALUES (" & strKokyaku & "," & strBankCode & "," & strShitenCode & "," & strSyumoku & "," & strKozaNumber & "," & strKozaName & "," & strSeikyuMonth & "," & strHikiotoshiDate & "," & strSeikyu & "," & strKasan & "," & strBankName & "," & strShitenName & "," & strKekka & ")"
                     intRet = basADOdotNet.Execute_Query_Compact(strSQL & strValues, 0)
                     If intRet <> 0 Then Return -1
                 Next
