@@ -166,9 +166,9 @@ Public Class frmPatientInfo
         Dim wName As String
         Dim wKana As String
         Dim whikibi As String
-        Dim whikicode As String
         Dim whikibank As String
         Dim whikishiten As String
+        Dim whikisyumoku As String
         Dim whikikouza As String
         Dim whikimei As String
         Dim whikikasan As String
@@ -176,16 +176,16 @@ Public Class frmPatientInfo
         Dim whikiuser As String
         Dim wBank As String
         Dim wShiten As String
-        Dim wBank1 As String = ""
+        Dim wOomoji As String = ""
         Dim wSql As String
 
         wCode = ""
         wName = ""
         wKana = ""
         whikibi = ""
-        whikicode = ""
         whikibank = ""
         whikishiten = ""
+        whikisyumoku = ""
         whikikouza = ""
         whikimei = ""
         whikikasan = ""
@@ -231,18 +231,18 @@ Public Class frmPatientInfo
                 MessageBox.Show("銀行コードを４桁で指定して下さい。", "入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            whikicode = "'" & txtBankCode.Text.Replace("'", "''") & "'"
+            whikibank = "'" & txtBankCode.Text.Replace("'", "''") & "'"
 
             If txtShitenCode.Text.Length <> 3 Then
                 MessageBox.Show("支店コードを３桁指定して下さい。", "入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            whikibank = "'" & txtShitenCode.Text.Replace("'", "''") & "'"
+            whikishiten = "'" & txtShitenCode.Text.Replace("'", "''") & "'"
 
             If cmbKoza.Text = "普通" Then
-                whikishiten = "'1'"
+                whikisyumoku = "'1'"
             ElseIf cmbKoza.Text = "当座" Then
-                whikishiten = "'2'"
+                whikisyumoku = "'2'"
             Else
                 MessageBox.Show("口座種別を選択して下さい。", "入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -264,8 +264,8 @@ Public Class frmPatientInfo
                 Exit Sub
             End If
 
-            wBank1 = basBankData.Convert_KomojiKana(txtKozaName.Text)
-            If txtKozaName.Text <> wBank1 Then
+            wOomoji = basBankData.Convert_KomojiKana(txtKozaName.Text)
+            If txtKozaName.Text <> wOomoji Then
                 MessageBox.Show("預金者名に小文字が含まれています。大文字で指定して下さい。", "入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -316,16 +316,16 @@ Public Class frmPatientInfo
             If txtUpdate.Text = "0" Then
                 '新規
                 wSql = "INSERT INTO 利用者口座 (利用者ID,顧客番号,銀行番号,支店番号,預金種目,口座番号,預金者名,加算額,開始日,引落し日,利用者番号,利用者名,利用者カナ,銀行名,支店名)"
-                wSql = wSql & " VALUES (" & wPTNUMBER & "," & whikiuser & "," & whikicode & "," & whikibank & "," & _
-                    whikishiten & "," & whikikouza & "," & whikimei & "," & whikikasan & "," & whikistart & "," & _
+                wSql = wSql & " VALUES (" & wPTNUMBER & "," & whikiuser & "," & whikibank & "," & whikishiten & "," & _
+                    whikisyumoku & "," & whikikouza & "," & whikimei & "," & whikikasan & "," & whikistart & "," & _
                     whikibi & "," & wCode & "," & wName & "," & wKana & "," & wBank & "," & wShiten & ")"
             Else
                 '修正
                 wSql = "UPDATE 利用者口座 SET " & _
                     "顧客番号=" & whikiuser & "," & _
-                    "銀行番号=" & whikicode & "," & _
-                    "支店番号=" & whikibank & "," & _
-                    "預金種目=" & whikishiten & "," & _
+                    "銀行番号=" & whikibank & "," & _
+                    "支店番号=" & whikishiten & "," & _
+                    "預金種目=" & whikisyumoku & "," & _
                     "口座番号=" & whikikouza & "," & _
                     "預金者名=" & whikimei & "," & _
                     "加算額=" & whikikasan & "," & _
