@@ -171,7 +171,7 @@ Public Class frmBankResult
         Dim nRow As Integer                             ' 行用
         Dim intMaxCount As Integer                      ' 表の数の最大数
         Dim curKeiyakuNo As String
-        Dim curBankCode As String
+        Dim curKekka As String
         Dim curKingaku As String
         Dim curSeiyaku As String
         Dim curSeikyu As String
@@ -201,13 +201,13 @@ Public Class frmBankResult
                     ' and ends the loop, and earlier updates remain.
                     curKeiyakuNo = Replace(.Rows(nRow).Cells(11).Value.ToString, "'", "''") ' 顧客番号
                     ' Cell 12 is the 結果 column. Its text becomes the new 結果 value.
-                    curBankCode = Replace(.Rows(nRow).Cells(12).Value.ToString, "'", "''")
+                    curKekka = Replace(.Rows(nRow).Cells(12).Value.ToString, "'", "''")
                     curKingaku = .Rows(nRow).Cells(9).Value.ToString
                     If Try_FormatAmount(curKingaku, curKingaku) Then
                         ' A row matches only if 引落日, 請求月, 顧客番号 and 請求額+加算額 all agree with this
                         ' row. Rows saved by 追加 have 加算額 0, so 請求額 5000 matches a file amount of
                         ' 5000. Rows whose amount does not parse are skipped without a message.
-                        intRetCode = Execute_Query_Compact(curSeiyaku & "'" & curBankCode & "'" & curSeikyu & _
+                        intRetCode = Execute_Query_Compact(curSeiyaku & "'" & curKekka & "'" & curSeikyu & _
                                     " AND 顧客番号='" & curKeiyakuNo & "' AND 請求額+加算額=" & curKingaku, 0)
                         If intRetCode > 0 Then
                             cntRecords += 1
@@ -293,7 +293,7 @@ Public Class frmBankResult
                 .Columns(0).HeaderText = "区分"                                             ' ヘッダーテキスト。
                 .Columns(0).Width = 50                                                  ' 幅
                 .Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft   ' 配置3
-                .Columns.Add("column12", "銀行コード")                                       ' 1
+                .Columns.Add("column2", "銀行コード")                                       ' 1
                 .Columns(1).HeaderText = "銀行コード"                                       ' ヘッダーテキスト。
                 .Columns(1).Width = 100                                                  ' 幅
                 .Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft   ' 配置3

@@ -102,7 +102,7 @@ Public Class frmKozaSansyo
         Dim reader As FileIO.TextFieldParser = Nothing
 
         Dim Count As Integer = 0
-        Dim SkipCount As Integer = 0
+        Dim MatchCount As Integer = 0
 
         Dim LineTbl() As String
         Dim FileMei As String = basNetKyoutuu.Get_AppPath2() + "\" + "pat_bank.csv"
@@ -133,9 +133,9 @@ Public Class frmKozaSansyo
             reader.SetDelimiters(",")
 
             ' Count starts at -1 so that after each Rows.Add it equals the index of the row just
-            ' added. SkipCount counts the matches.
+            ' added.
             Count = -1
-            SkipCount = 0
+            MatchCount = 0
 
             With dgvData
                 ' Hiding the grid while rows are added avoids a repaint for each row.
@@ -165,7 +165,7 @@ Public Class frmKozaSansyo
                         .Rows(Count).Cells(8).Value = LineTbl(8)            '名義人
                         .Rows(Count).Cells(9).Value = LineTbl(9)            '顧客番号
                         .Rows(Count).Cells(10).Value = LineTbl(10)          '加算額
-                        SkipCount += 1
+                        MatchCount += 1
                     End If
 
                     Application.DoEvents()
@@ -175,7 +175,7 @@ Public Class frmKozaSansyo
                 .Visible = True
 
                 ' For example, 1234 matches show as "データ内容  1,234件".
-                GroupBox2.Text = "データ内容  " & SkipCount.ToString("#,0件")
+                GroupBox2.Text = "データ内容  " & MatchCount.ToString("#,0件")
             End With
 
             ' Returns 0 on success and -1 when the file cannot be opened or a row fails.

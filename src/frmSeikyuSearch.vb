@@ -174,7 +174,7 @@ Public Class frmSeikyuSearch
         Dim arr() As String
         Dim strValues As String = ""
         Dim strBackupSTR As String
-        Dim str_pat_id As String = ""
+        Dim str_amount As String = ""
         Dim str_houkan_name As String = ""
         Dim str_kouza_data As String = ""
         Dim dPatId As Decimal
@@ -204,7 +204,7 @@ Public Class frmSeikyuSearch
                 For iLoop = 0 To iRowCount
                     ' Column 11 holds the debit total and column 13 holds the text from
                     ' Get_Kouza_Data2. Both depend on the column order built in Set_Grid.
-                    str_pat_id = .Rows(iLoop).Cells(11).Value.ToString
+                    str_amount = .Rows(iLoop).Cells(11).Value.ToString
                     str_kouza_data = .Rows(iLoop).Cells(13).Value.ToString
 
                     ' The pat_id value is the part before the first "-" in column 13. Text with no
@@ -214,7 +214,7 @@ Public Class frmSeikyuSearch
                     ' result is 0 (collected). Skipped rows are not counted.
                     If arr.Length > 0 AndAlso bHokan2Date AndAlso .Rows(iLoop).Cells(12).Value.ToString <> "0" _
                         AndAlso Decimal.TryParse(arr(0).Trim, dPatId) _
-                        AndAlso Decimal.TryParse(str_pat_id.Trim, dAmount) Then
+                        AndAlso Decimal.TryParse(str_amount.Trim, dAmount) Then
                         ' The invariant culture keeps the decimal point and the #date# literal
                         ' independent of the Windows locale. Quotes are doubled inside the text
                         ' values. line_no is always 1.
