@@ -50,19 +50,19 @@ Public Class frmBankSearch
             End If
         End If
         Dim strWWSQL As String = "SELECT * FROM 銀行マスタ"
-        Dim strWWSort As String = ""
+        Dim strWWWhere As String = ""
         ' Code boxes take precedence: when either code is entered, both name boxes are ignored.
         If txtSCode.Text.Length > 0 Or txtSCode2.Text.Length > 0 Then
             If txtSCode.Text.Length > 0 Then
                 ' Single quotes are doubled so the typed text stays inside the SQL string literal.
-                strWWSort = " WHERE 銀行コード='" & Replace(txtSCode.Text, "'", "''") & "'"
+                strWWWhere = " WHERE 銀行コード='" & Replace(txtSCode.Text, "'", "''") & "'"
                 intSetItem = 1
             End If
             If txtSCode2.Text.Length > 0 Then
                 If intSetItem = 0 Then
-                    strWWSort = " WHERE 支店コード='" & Replace(txtSCode2.Text, "'", "''") & "'"
+                    strWWWhere = " WHERE 支店コード='" & Replace(txtSCode2.Text, "'", "''") & "'"
                 Else
-                    strWWSort = strWWSort & " AND 支店コード='" & Replace(txtSCode2.Text, "'", "''") & "'"
+                    strWWWhere = strWWWhere & " AND 支店コード='" & Replace(txtSCode2.Text, "'", "''") & "'"
                 End If
             End If
         ElseIf txtSName.Text.Length > 0 Or txtSName2.Text.Length > 0 Then
@@ -71,9 +71,9 @@ Public Class frmBankSearch
                 ' A result of 3 searches the kanji name column; any other result searches the
                 ' furigana column. Both are prefix matches because % is appended.
                 If intRet = 3 Then
-                    strWWSort = " WHERE 銀行名 Like '" & Replace(txtSName.Text, "'", "''") & "%'"         '全角入力
+                    strWWWhere = " WHERE 銀行名 Like '" & Replace(txtSName.Text, "'", "''") & "%'"         '全角入力
                 Else
-                    strWWSort = " WHERE 銀行フリガナ Like '" & Replace(txtSName.Text, "'", "''") & "%'"         '半角入力
+                    strWWWhere = " WHERE 銀行フリガナ Like '" & Replace(txtSName.Text, "'", "''") & "%'"         '半角入力
                 End If
                 intSetItem = 1
             End If
@@ -81,15 +81,15 @@ Public Class frmBankSearch
                 intRet = Check_CharacterSet(txtSName2.Text)
                 If intRet = 3 Then
                     If intSetItem = 0 Then
-                        strWWSort = " WHERE 支店名 Like '" & Replace(txtSName2.Text, "'", "''") & "%'"         '全角入力
+                        strWWWhere = " WHERE 支店名 Like '" & Replace(txtSName2.Text, "'", "''") & "%'"         '全角入力
                     Else
-                        strWWSort = strWWSort & " AND 支店名 Like '" & Replace(txtSName2.Text, "'", "''") & "%'"
+                        strWWWhere = strWWWhere & " AND 支店名 Like '" & Replace(txtSName2.Text, "'", "''") & "%'"
                     End If
                 Else
                     If intSetItem = 0 Then
-                        strWWSort = " WHERE 支店フリガナ Like '" & Replace(txtSName2.Text, "'", "''") & "%'"         '半角入力
+                        strWWWhere = " WHERE 支店フリガナ Like '" & Replace(txtSName2.Text, "'", "''") & "%'"         '半角入力
                     Else
-                        strWWSort = strWWSort & " AND 支店フリガナ Like '" & Replace(txtSName2.Text, "'", "''") & "%'"
+                        strWWWhere = strWWWhere & " AND 支店フリガナ Like '" & Replace(txtSName2.Text, "'", "''") & "%'"
                     End If
                 End If
             End If
@@ -98,12 +98,12 @@ Public Class frmBankSearch
         ' here and AND can be appended directly.
         If chkAll.Checked = False Then
             '全て表示
-            strWWSort = strWWSort & " AND 表示フラグ=1"
+            strWWWhere = strWWWhere & " AND 表示フラグ=1"
         End If
         If intDBType = 1 Then
-            intRet = Set_Data(strWWSQL & strWWSort & " ORDER BY 銀行コード,支店フリガナ")
+            intRet = Set_Data(strWWSQL & strWWWhere & " ORDER BY 銀行コード,支店フリガナ")
         Else
-            intRet = Set_Data_Compact(strWWSQL & strWWSort & " ORDER BY 銀行コード,支店フリガナ")
+            intRet = Set_Data_Compact(strWWSQL & strWWWhere & " ORDER BY 銀行コード,支店フリガナ")
         End If
 
     End Sub
@@ -242,15 +242,13 @@ Public Class frmBankSearch
             ret = Execute_Query_Compact2(strWWSQL, 1)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             If Not SqlCeResultSet Is Nothing Then
-                ' The result set is read through SqlCeDataReader. If the object is not of that
-                ' type, the cast throws and the Catch block reports it.
-                If DirectCast(SqlCeResultSet, SqlServerCe.SqlCeDataReader).HasRows Then
+                If SqlCeResultSet.HasRows Then
                     intRecCnt2 = -1
                     intRecCnt = 0
                     With dgvData
 
                         .Visible = False
-                        Do While (DirectCast(SqlCeResultSet, SqlServerCe.SqlCeDataReader).Read())
+                        Do While (SqlCeResultSet.Read())
                             intRecCnt2 += 1
                             .Rows.Add()
                             .Rows(intRecCnt2).Cells(0).Value = SqlCeResultSet("銀行コード").ToString.Trim
@@ -271,7 +269,7 @@ Public Class frmBankSearch
                         Loop
                         .Visible = True
                     End With
-                    DirectCast(SqlCeResultSet, SqlServerCe.SqlCeDataReader).Close()
+                    SqlCeResultSet.Close()
                 End If
             End If
             ret = 0
