@@ -85,9 +85,8 @@ Module basHoukan2Bank
         intZenAraiCount = 0
         intSonotaCount = 0
 
-        Dim intRow As Integer = 0
         ' The result stays 0 unless every section completes.
-        Create_seikyuData = intRow
+        Create_seikyuData = 0
         Dim strsqlW As String = ""
         '
         Dim strLogMsg As String = ""
@@ -346,9 +345,8 @@ NextKaigoData:
                         If strKingaku.Trim = "0" And intWZero = 1 Then
                             '0も出す
                         Else
-                            ' Skips the insert when the total is zero. This section's rows are
-                            ' counted in intZenAraiCount.
-                            GoTo NextHokenData
+                            ' Skips the insert when the total is zero.
+                            GoTo NextZenAraiData
                         End If
                     End If
 
@@ -407,7 +405,7 @@ NextKaigoData:
                         '
                     End If
 
-NextHokenData:
+NextZenAraiData:
                     '画面にも制御を渡す
                     Application.DoEvents()
                 Loop
@@ -441,7 +439,7 @@ NextHokenData:
                         If strKingaku.Trim = "0" And intWZero = 1 Then
                             '0も出す
                         Else
-                            GoTo NextHokenData2
+                            GoTo NextSonotaData
                         End If
                     End If
 
@@ -500,7 +498,7 @@ NextHokenData:
                         '
                     End If
 
-NextHokenData2:
+NextSonotaData:
                     '画面にも制御を渡す
                     Application.DoEvents()
                 Loop

@@ -37,9 +37,7 @@ Public Class frmMisyu2Houkan
         ' DateTime.Parse throws if the string is not a date in the current culture.
         txtTaisyoMonth.Value = DateTime.Parse(Add_Month(strNowSyoriDate, 1))
 
-        Dim MaxCode As String = Get_Provider_Code()
-
-        txtProviderNumber.Text = MaxCode
+        txtProviderNumber.Text = Get_Provider_Code()
 
 
     End Sub

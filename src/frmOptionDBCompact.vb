@@ -13,15 +13,8 @@ Public Class frmOptionDBCompact
 
     Private Sub cmdSansyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSansyo.Click
         Dim strYobidasi As String
-        Dim strCommonPath As New System.Text.StringBuilder
-        Dim strDefault As New System.Text.StringBuilder
-        Dim strCommonName As New System.Text.StringBuilder
 
-        strDefault.Append(strDefaultFileName)
-        strCommonPath.Append(Get_AppPath2())
-        strCommonName.Append("データベースファイル")
-
-        strYobidasi = Get_FileName(strDefault.ToString, strCommonPath.ToString, "データファイル(*.sdf)|*.sdf|すべてのファイル(*.*)|*.*", strCommonName.ToString)
+        strYobidasi = Get_FileName(strDefaultFileName, Get_AppPath2(), "データファイル(*.sdf)|*.sdf|すべてのファイル(*.*)|*.*", "データベースファイル")
 
         ' An empty result leaves the current path unchanged.
         If strYobidasi.Length > 0 Then
