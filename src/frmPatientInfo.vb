@@ -724,7 +724,21 @@ Public Class frmPatientInfo
             wSQL = wSQL & " AND hidden_pat='1'"
         End If
 
+        strNowkanjyaID = ""
+        strNowkanjyaCode = ""
+        strNowKanjyaName = ""
+        strNowKanjyaKana = ""
+
         wrtn = Get_Data(wSQL & " ORDER BY pat_knm")
+
+        If dgvData.Rows.Count > 0 Then
+            strNowkanjyaID = CStr(dgvData.Rows(0).Cells(0).Value)
+            strNowkanjyaCode = CStr(dgvData.Rows(0).Cells(6).Value)
+            strNowKanjyaName = CStr(dgvData.Rows(0).Cells(1).Value)
+            strNowKanjyaKana = CStr(dgvData.Rows(0).Cells(2).Value)
+
+            wrtn = Get_Data_Kouza(strNowkanjyaID)
+        End If
     End Sub
 
     Private Function Set_Grid() As Integer

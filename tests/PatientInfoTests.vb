@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Houkan2Bank
 
-' The patients' bank accounts through frmPatientInfo's own code, on a form that is never shown.
+' The patients' bank accounts through frmPatientInfo's own code.
 <Collection("basADOdotNet")>
 Public Class PatientInfoTests
     Inherits AdoTestBase
@@ -70,6 +70,34 @@ Public Class PatientInfoTests
             Run(frm, "cmdDelete_Click", frm, EventArgs.Empty)
             Assert.Equal({"", "0"}, {frm.txtBankCode.Text, frm.txtUpdate.Text})
             Assert.Equal("", Account_Number())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub KanaButtonMakesTheFirstListedPatientTheCurrentOne()
+        Dim strHkn As String = Path.Combine(strDir, "data.hkn")
+        File.WriteAllBytes(strHkn, New Byte() {})
+        basADOdotNet.strConnectionStringAccess2007 = basADOdotNet.Create_Connection_Access2007(strHkn, "")
+        basADOdotNet.Execute_Query_OleDB(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hkn_schema.sql")), 0)
+        For Each s In {"(1,'A01','山本きよ','やまもときよ','2',#1940/05/05#,NULL,NULL,NULL,'1')",
+                       "(2,'A02','伊藤翔','いとうしょう','1',#1990/10/10#,NULL,NULL,NULL,'1')"}
+            Assert.Equal(1, basADOdotNet.Execute_Query_OleDB("INSERT INTO m_insd VALUES " & s, 0))
+        Next
+        basADOdotNet.DB_Close_ACCESS2007()
+        basADOdotNet.strConnectionStringAccess2007 = basADOdotNet.Create_Connection_Access2007R(strHkn, "")
+        Assert.Equal(0, basADOdotNet.Execute_Query_Compact("INSERT INTO 利用者口座 (利用者ID,口座番号) VALUES (1,'1111111'),(2,'2222222')", 0))
+
+        Using objAnswer As New MessageBoxAnswer, frm As New frmPatientInfo
+            frm.Show()
+            frm.txtSName.Text = "ﾔﾏ"
+            frm.cmdSearch.PerformClick()
+            Assert.Equal({"1", "1111111"}, {basHoukan2Bank.strNowkanjyaID, frm.txtKozaNumber.Text})
+            ' い lists 伊藤翔 alone: he, not 山本きよ, is the patient that 保存 and 削除 act on.
+            frm.cmdI.PerformClick()
+            Assert.Equal({"2", "A02", "伊藤翔", "いとうしょう", "2222222"},
+                         {basHoukan2Bank.strNowkanjyaID, basHoukan2Bank.strNowkanjyaCode, basHoukan2Bank.strNowKanjyaName,
+                          basHoukan2Bank.strNowKanjyaKana, frm.txtKozaNumber.Text})
+            Assert.Empty(objAnswer.Captions)
         End Using
     End Sub
 
